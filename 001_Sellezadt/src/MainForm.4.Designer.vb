@@ -1,0 +1,62 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip As System.Windows.Forms.MenuStrip
+    Friend WithEvents ファイルFToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 新規作成NToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 開くOToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 上書き保存SToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 名前を付けて保存AToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 終了XToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ヘルプHToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents オンラインヘルプHToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WebページへWToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents バージョン情報AToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents 新規作成NToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents 開くOToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents 上書き保存SToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents toolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents オンラインヘルプHToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents DesignTab As System.Windows.Forms.TabControl
+    Friend WithEvents EventEditPage As System.Windows.Forms.TabPage
+    Friend WithEvents TittleFormPage As System.Windows.Forms.TabPage
+    Friend WithEvents T_SplitContainer As System.Windows.Forms.SplitContainer
+    Friend WithEvents T_ImageField As System.Windows.Forms.GroupBox
+    Friend WithEvents T_PropertyField As System.Windows.Forms.GroupBox
+    Friend WithEvents T_PropertyPanel As System.Windows.Forms.Panel
+    Friend WithEvents ExitBtnField As System.Windows.Forms.GroupBox
+    Friend WithEvents ExitBtnSizeField As System.Windows.Forms.GroupBox
+    Friend WithEvents T_InfoLabel1 As System.Windows.Forms.Label
+    Friend WithEvents ExitBtnPosField As System.Windows.Forms.GroupBox
+    Friend WithEvents ExitBtnTopLabel As System.Windows.Forms.Label
+    Friend WithEvents ExitBtnLeftLabel As System.Windows.Forms.Label
+    Friend WithEvents Ro_ExitBtnImgSetBtn As System.Windows.Forms.Button
+    Friend WithEvents Ro_ExitBtnImgTxt As System.Windows.Forms.TextBox
+    Friend WithEvents Ro_ExitBtnImgLabel As System.Windows.Forms.Label
+    Friend WithEvents ExitBtnImgSetBtn As System.Windows.Forms.Button
+    Friend WithEvents ExitBtnImgTxt As System.Windows.Forms.TextBox
+    Friend WithEvents ExitBtnImgLabel As System.Windows.Forms.Label
+    Friend WithEvents StartBtnField As System.Windows.Forms.GroupBox
+    Friend WithEvents StartBtnSizeField As System.Windows.Forms.GroupBox
+    Friend WithEvents T_BtnHeightLabel As System.Windows.Forms.Label
+    Friend WithEvents T_BtnWidthLabel As System.Windows.Forms.Label
+    Friend WithEvents StartBtnPosField As System.Windows.Forms.GroupBox
+    Friend WithEvents StartBtnTopLabel As System.Windows.Forms.Label
+    Friend WithEvents StartBtnLeftLabel As System.Windows.Forms.Label
+    Friend WithEvents Ro_StartBtnImgSetBtn As System.Windows.Forms.Button
+    Friend WithEvents Ro_StartBtnImgTxt As System.Windows.Forms.TextBox
+    Friend WithEvents Ro_StartBtnImgLabel As System.Windows.Forms.Label
+    Friend WithEvents StartBtnImgSetBtn As System.Windows.Forms.Button
+    Friend WithEvents StartBtnImgTxt As System.Windows.Forms.TextBox
+    Friend WithEvents StartBtnImgLabel As System.Windows.Forms.Label
+    Friend WithEvents T_BasicInfoField As System.Windows.Forms.GroupBox
+    Friend WithEvents TittleSESetBtn As System.Windows.Forms.Button
+    Friend WithEvents TittleSETxt As System.Windows.Forms.TextBox
+    Friend WithEvents TittleSELabel As System.Windows.Forms.Label
+
+End Class

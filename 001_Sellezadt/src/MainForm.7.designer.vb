@@ -1,0 +1,63 @@
+Partial Public Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents StandImgWidthLabel As System.Windows.Forms.Label
+    Friend WithEvents MC_OptionField As System.Windows.Forms.GroupBox
+    Friend WithEvents FacePic_UnEnabledCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents MsgWndField As System.Windows.Forms.GroupBox
+    Friend WithEvents MW_RectColorField As System.Windows.Forms.GroupBox
+    Friend WithEvents MW_RectColorSetBtn As System.Windows.Forms.Button
+    Friend WithEvents MW_RectColorLabel As System.Windows.Forms.Label
+    Friend WithEvents MW_FontField As System.Windows.Forms.GroupBox
+    Friend WithEvents MW_FontStyleField As System.Windows.Forms.GroupBox
+    Friend WithEvents MW_FontStyleCmb As System.Windows.Forms.ComboBox
+    Friend WithEvents MW_FontColorField As System.Windows.Forms.GroupBox
+    Friend WithEvents MW_FontColorSetBtn As System.Windows.Forms.Button
+    Friend WithEvents MW_FontColorLabel As System.Windows.Forms.Label
+    Friend WithEvents MW_BgColorField As System.Windows.Forms.GroupBox
+    Friend WithEvents MW_BgColorOptCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents MW_BgColorSetBtn As System.Windows.Forms.Button
+    Friend WithEvents MW_BgColorTransparentSetBtn As System.Windows.Forms.Button
+    Friend WithEvents MW_BgColorLabel As System.Windows.Forms.Label
+    Friend WithEvents MW_FrameImgSetBtn As System.Windows.Forms.Button
+    Friend WithEvents MW_FrameImgTxt As System.Windows.Forms.TextBox
+    Friend WithEvents MW_FrameImgLabel As System.Windows.Forms.Label
+    Friend WithEvents ExtraFormPage As System.Windows.Forms.TabPage
+    Friend WithEvents MW_ShadowOptCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents MW_ShadowColorField As System.Windows.Forms.GroupBox
+    Friend WithEvents MW_ShadowColorSetBtn As System.Windows.Forms.Button
+    Friend WithEvents MW_ShadowColorLabel As System.Windows.Forms.Label
+    Friend WithEvents MC_DummyField3 As System.Windows.Forms.GroupBox
+    Friend WithEvents MC_SEField As System.Windows.Forms.GroupBox
+    Friend WithEvents ClickSESetBtn As System.Windows.Forms.Button
+    Friend WithEvents ClickSETxt As System.Windows.Forms.TextBox
+    Friend WithEvents ClickSELabel As System.Windows.Forms.Label
+    Friend WithEvents ExtraModeField As System.Windows.Forms.GroupBox
+    Friend WithEvents ExtraMode3 As System.Windows.Forms.RadioButton
+    Friend WithEvents ExtraMode2 As System.Windows.Forms.RadioButton
+    Friend WithEvents ExtraMode1 As System.Windows.Forms.RadioButton
+    Friend WithEvents MC_ImgFieldPanel As System.Windows.Forms.Panel
+    Friend WithEvents MC_ImagePanel As System.Windows.Forms.Panel
+    Friend WithEvents MC_DummyField2 As System.Windows.Forms.GroupBox
+    Friend WithEvents MC_DummyField1 As System.Windows.Forms.GroupBox
+    Friend WithEvents MainPic As System.Windows.Forms.PictureBox
+    Friend WithEvents LabelField As System.Windows.Forms.GroupBox
+    Friend WithEvents LabelEditBtn As System.Windows.Forms.Button
+    Friend WithEvents LabelMoveField As System.Windows.Forms.GroupBox
+    Friend WithEvents LabelDownBtn As System.Windows.Forms.Button
+    Friend WithEvents LabelUpBtn As System.Windows.Forms.Button
+    Friend WithEvents LabelDelBtn As System.Windows.Forms.Button
+    Friend WithEvents LabelAddBtn As System.Windows.Forms.Button
+    Friend WithEvents LabelList As System.Windows.Forms.ListBox
+    Friend WithEvents EX_SplitContainer As System.Windows.Forms.SplitContainer
+    Friend WithEvents EX_ImageField As System.Windows.Forms.GroupBox
+    Friend WithEvents EX_ImgFieldPanel As System.Windows.Forms.Panel
+    Friend WithEvents EX_ImagePanel As System.Windows.Forms.Panel
+    Friend WithEvents ExtraBgPic As System.Windows.Forms.PictureBox
+    Friend WithEvents EX_PropertyField As System.Windows.Forms.GroupBox
+    Friend WithEvents EX_PropertyPanel As System.Windows.Forms.Panel
+    Friend WithEvents TempExtraBgPic As System.Windows.Forms.PictureBox
+    Friend WithEvents ExtraOptionField As System.Windows.Forms.GroupBox
+    Friend WithEvents Thumbnail_MonoEffectCheck As System.Windows.Forms.CheckBox
+
+End Class

@@ -1,0 +1,500 @@
+Public Class MciSound
+
+    Private Declare Function mciSendString Lib "winmm.dll" Alias "mciSendStringA" ( _
+        ByVal lpstrCommand As String, _
+        ByVal lpstrReturnString As String, _
+        ByVal uReturnLength As Integer, _
+        ByVal hwndCallback As Integer) As Integer
+
+    Private WithEvents BGMLoopTimer As Timer = New Timer
+    Private WithEvents SEPlayCheckTimer As Timer = New Timer
+    Private WithEvents VoicePlayCheckTimer As Timer = New Timer
+
+    Public BGMPlaying As Boolean = False
+    Public SEPlaying As Boolean = False
+    Public VoicePlaying As Boolean = False
+
+    ''' <summary>
+    ''' The string "Nothing" marks "no file" throughout this class, so a file literally named that
+    ''' cannot be played.
+    ''' </summary>
+    Public BGMFileName As String = "Nothing"
+    Public VoiceFileName As String = "Nothing"
+
+    ''' <summary>
+    ''' Holds the name of a temp file that was still present after deletion, and is shared by BGM
+    ''' and voice. Once it is set, mp3 temp copies are kept and reused instead of decrypted again,
+    ''' and that one name is played from a copy with "_" before the extension.
+    ''' </summary>
+    Public ErrFileName As String = "Nothing"
+
+    Public Sub New()
+
+        SEPlayCheckTimer.Enabled = False
+        VoicePlayCheckTimer.Enabled = False
+
+        BGMLoopTimer.Interval = 1000
+        VoicePlayCheckTimer.Interval = 1000
+
+    End Sub
+
+#Region "BGMに関する処理"
+
+    ''' <summary>
+    ''' Stops any current track first, because the BGM alias must be closed before it can be opened
+    ''' again. Passing "Nothing" only stops.
+    ''' </summary>
+    Public Sub BGM_Play(ByVal FileName As String, ByVal Looping As Boolean)
+        Dim ret As Integer
+        Dim command As String
+        Dim returnstring As String
+
+        BGM_Stop()
+        If FileName = "Nothing" Then Exit Sub
+
+        If ErrFileName = "Nothing" Then
+
+            ' The move below expects the decrypted copy under TempFolderPath with the same name,
+            ' and it overwrites any earlier copy in the BGM temp folder.
+            Decryption(MainForm.DataFolderPath & "\BGM", FileName, MainForm.CryptoKey)
+
+            My.Computer.FileSystem.MoveFile(MainForm.TempFolderPath & "\" & FileName, MainForm.BGMTempFolderPath & "\" & FileName, True)
+            'mp3のファイル名が「start」だとコマンドが失敗し再生できないため
+            'ファイル名を起動不能な物にする
+            'ダミーのファイル名を例えば「xxxx_.mp3」とすると起動不能になる
+        ElseIf ErrFileName = FileName Then
+
+            Dim pos As Integer
+            Dim filename0 As String
+            Dim filename1 As String
+
+            ' The name must contain a dot here. For "theme.mp3", filename0 is "theme", filename1
+            ' is ".mp3", and the copy played is "theme_.mp3", which leaves the undeleted file
+            ' alone.
+            pos = FileName.LastIndexOf(".")
+            filename0 = FileName.Remove(pos)
+            filename1 = FileName.Substring(pos)
+
+            If My.Computer.FileSystem.FileExists( _
+               MainForm.BGMTempFolderPath & "\" & filename0 & "_" & _
+               filename1) = False Then
+
+                Decryption(MainForm.DataFolderPath & "\BGM", FileName, MainForm.CryptoKey)
+
+                My.Computer.FileSystem.MoveFile(MainForm.TempFolderPath & "\" & FileName, _
+                MainForm.BGMTempFolderPath & "\" & filename0 & "_" & filename1, True)
+            End If
+
+            FileName = filename0 & "_" & filename1
+        Else
+
+            ' Reuses a copy left from earlier playback, since Stop keeps mp3 copies while
+            ' ErrFileName is set.
+            If My.Computer.FileSystem.FileExists( _
+               MainForm.BGMTempFolderPath & "\" & FileName) = False Then
+
+                Decryption(MainForm.DataFolderPath & "\BGM", FileName, MainForm.CryptoKey)
+
+                My.Computer.FileSystem.MoveFile(MainForm.TempFolderPath & "\" & FileName, MainForm.BGMTempFolderPath & "\" & FileName, True)
+            End If
+
+        End If
+        ' The path is quoted so spaces in folder names do not split the command, and mpegvideo is
+        ' the device type that accepts the "repeat" flag used below.
+        command = String.Format("open ""{0}"" type mpegvideo alias BGM", MainForm.BGMTempFolderPath & "\" & FileName)
+        returnstring = ""
+
+        ' コマンド文字列を実行する
+        ret = mciSendString(command, returnstring, 0, 0)
+        ' On failure nothing is marked as playing, so the next Stop skips cleanup and the
+        ' decrypted copy stays in the temp folder.
+        If ret = 0 Then
+            If Looping = True Then
+                returnstring = "play BGM repeat"
+                command = ""
+                ret = mciSendString(returnstring, command, 0, 0)
+            Else
+                returnstring = "play BGM"
+                command = ""
+                ret = mciSendString(returnstring, command, 0, 0)
+            End If
+
+            BGMPlaying = True
+            ' Keeps the name actually opened, including any "_" suffix, so Stop deletes the right
+            ' file.
+            BGMFileName = FileName
+            BGM_SetVolume()
+
+        Else
+            MessageBox.Show("指定ファイル（" & FileName & "）を再生できません" & vbCrLf _
+                            & "ファイルは有効なサウンドファイルではありません", _
+                            "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Public so a changed setting can be applied to the running track. The mpegvideo device takes
+    ''' 0 to 1000; with no open alias the command just fails and the result is ignored.
+    ''' </summary>
+    Public Sub BGM_SetVolume()
+        Dim ret As Integer
+        Dim command As String = "setaudio BGM volume to " & CStr(MainForm.us.BGMVolume)
+        Dim returnstring As String = ""
+
+        ' コマンド文字列を実行する
+        ret = mciSendString(command, returnstring, 0, 0)
+
+    End Sub
+
+    Public Sub BGM_Stop()
+
+        ' Only acts while a track is marked as playing, so a second call does nothing.
+        If BGMPlaying Then
+            Dim ret As Integer
+            Dim command As String = "stop BGM"
+            Dim returnstring As String = ""
+            Dim pos As Integer
+            Dim ext As String
+
+            ' コマンド文字列を実行する
+            ret = mciSendString(command, returnstring, 0, 0)
+
+            ' MCI keeps the file open until close, so close must come before the delete below.
+            returnstring = "close BGM"
+            command = ""
+
+            ' コマンド文字列を実行する
+            ret = mciSendString(returnstring, command, 0, 0)
+
+            If ErrFileName = "Nothing" Then
+
+                My.Computer.FileSystem.DeleteFile(MainForm.BGMTempFolderPath & "\" & _
+                                                  BGMFileName)
+
+                ' If the copy survives deletion, its name is recorded so later plays of it use the
+                ' "_" copy.
+                If My.Computer.FileSystem.FileExists( _
+                      MainForm.BGMTempFolderPath & "\" & BGMFileName) Then
+
+                    ErrFileName = BGMFileName
+                End If
+            Else
+                pos = BGMFileName.LastIndexOf(".")
+
+                If pos > -1 Then
+                    ext = BGMFileName.Substring(pos).ToLower
+
+                    ' Once a name is recorded, mp3 copies are left in place for reuse by BGM_Play,
+                    ' and other types are still removed.
+                    Select Case ext
+                        Case ".mp3"
+                        Case Else
+                            My.Computer.FileSystem.DeleteFile(MainForm.BGMTempFolderPath & "\" & _
+                                                              BGMFileName)
+                    End Select
+                End If
+
+            End If
+
+            BGMPlaying = False
+            BGMFileName = "Nothing"
+        End If
+    End Sub
+
+#End Region
+
+#Region "SEに関する処理"
+
+    ''' <summary>
+    ''' Sound effects open straight from the data folder, with no decryption, no temp copy and no
+    ''' file cleanup.
+    ''' </summary>
+    Public Sub SE_Play(ByVal FileName As String)
+        Dim ret As Integer
+        Dim command As String
+        Dim returnstring As String
+
+        SE_Stop()
+        If FileName = "Nothing" Then Exit Sub
+
+        command = String.Format("open ""{0}"" type mpegvideo alias SE", MainForm.DataFolderPath & "\SE\" & FileName)
+        returnstring = ""
+
+        ' コマンド文字列を実行する
+        ret = mciSendString(command, returnstring, 0, 0)
+        If ret = 0 Then
+            returnstring = "play SE"
+            command = ""
+            ret = mciSendString(returnstring, command, 0, 0)
+
+            SEPlaying = True
+            SE_SetVolume()
+
+            ' Polled so the alias is closed once the effect ends and the next open succeeds. The
+            ' interval is never set, so it runs at the Timer default of 100 ms.
+            SEPlayCheckTimer.Enabled = True
+
+        Else
+            MessageBox.Show("指定ファイル（" & FileName & "）を再生できません" & vbCrLf _
+                            & "ファイルは有効なサウンドファイルではありません", _
+                            "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
+
+    End Sub
+
+    Public Sub SE_SetVolume()
+        Dim ret As Integer
+        Dim command As String = "setaudio SE volume to " & CStr(MainForm.us.SEVolume)
+        Dim returnstring As String = ""
+
+        ' コマンド文字列を実行する
+        ret = mciSendString(command, returnstring, 0, 0)
+
+    End Sub
+
+    Public Sub SE_Stop()
+
+        If SEPlaying Then
+            ' Disabled first so a pending tick cannot close the alias a second time.
+            SEPlayCheckTimer.Enabled = False
+
+            Dim ret As Integer
+            Dim command As String = "stop SE"
+            Dim returnstring As String = ""
+
+            ' コマンド文字列を実行する
+            ret = mciSendString(command, returnstring, 0, 0)
+
+            returnstring = "close SE"
+            command = ""
+
+            ' コマンド文字列を実行する
+            ret = mciSendString(returnstring, command, 0, 0)
+
+            SEPlaying = False
+        End If
+
+    End Sub
+
+    Private Sub SEPlayCheckTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SEPlayCheckTimer.Tick
+        Dim ret As Integer
+        ' MCI writes the status into this 255-character buffer, and the unused tail stays Chr(0)
+        ' and is stripped before the compare.
+        Dim buf As String = New String(Chr(0), 255)
+        Dim r As String
+        Dim command As String
+
+        command = "status SE mode"
+        ret = mciSendString(command, buf, Len(buf), 0)
+        r = Replace(buf, Chr(0), "")
+
+        ' Only the exact mode "stopped" ends playback, and any other mode keeps the timer polling.
+        If r = "stopped" Then
+            SEPlayCheckTimer.Enabled = False
+            command = "close SE"
+            ret = mciSendString(command, "", 0, 0)
+            SEPlaying = False
+        End If
+    End Sub
+
+#End Region
+
+#Region "Voiceに関する処理"
+
+    Public Sub Voice_Play(ByVal FileName As String)
+
+        ' Checked before Voice_Stop, so with voice turned off a call leaves any clip already
+        ' playing untouched.
+        If GameSetting.VoiceOpt = False Then Exit Sub
+
+        Dim ret As Integer
+        Dim command As String
+        Dim returnstring As String
+
+        Voice_Stop()
+        If FileName = "Nothing" Then Exit Sub
+
+        ' Same temp file scheme as BGM_Play, using the voice temp folder and the shared
+        ' ErrFileName.
+        If ErrFileName = "Nothing" Then
+
+            Decryption(MainForm.DataFolderPath & "\Voice", FileName, MainForm.CryptoKey)
+
+            My.Computer.FileSystem.MoveFile(MainForm.TempFolderPath & "\" & FileName, MainForm.VoiceTempFolderPath & "\" & FileName, True)
+        ElseIf ErrFileName = FileName Then
+
+            Dim pos As Integer
+            Dim filename0 As String
+            Dim filename1 As String
+
+            pos = FileName.LastIndexOf(".")
+            filename0 = FileName.Remove(pos)
+            filename1 = FileName.Substring(pos)
+
+            If My.Computer.FileSystem.FileExists( _
+               MainForm.VoiceTempFolderPath & "\" & filename0 & "_" & _
+               filename1) = False Then
+
+                Decryption(MainForm.DataFolderPath & "\Voice", FileName, MainForm.CryptoKey)
+
+                My.Computer.FileSystem.MoveFile(MainForm.TempFolderPath & "\" & FileName, _
+                MainForm.VoiceTempFolderPath & "\" & filename0 & "_" & filename1, True)
+            End If
+
+            FileName = filename0 & "_" & filename1
+        Else
+            If My.Computer.FileSystem.FileExists( _
+                  MainForm.VoiceTempFolderPath & "\" & FileName) = False Then
+
+                Decryption(MainForm.DataFolderPath & "\Voice", FileName, MainForm.CryptoKey)
+
+                My.Computer.FileSystem.MoveFile(MainForm.TempFolderPath & "\" & FileName, _
+                MainForm.VoiceTempFolderPath & "\" & FileName, True)
+            End If
+        End If
+
+        command = String.Format("open ""{0}"" type mpegvideo alias Voice", MainForm.VoiceTempFolderPath & "\" & FileName)
+
+        returnstring = ""
+
+        ' コマンド文字列を実行する
+        ret = mciSendString(command, returnstring, 0, 0)
+        If ret = 0 Then
+
+            returnstring = "play Voice"
+            command = ""
+            ret = mciSendString(returnstring, command, 0, 0)
+
+            VoicePlaying = True
+            VoiceFileName = FileName
+            Voice_SetVolume()
+
+            ' Polled once a second, and the tick closes the alias and removes the temp copy when
+            ' the clip ends.
+            VoicePlayCheckTimer.Enabled = True
+
+
+        Else
+            MessageBox.Show("指定ファイル（" & FileName & "）を再生できません" & vbCrLf _
+                            & "ファイルは有効なサウンドファイルではありません", _
+                            "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
+
+    End Sub
+
+    Public Sub Voice_SetVolume()
+        Dim ret As Integer
+        Dim command As String = "setaudio Voice volume to " & CStr(MainForm.us.VoiceVolume)
+        Dim returnstring As String = ""
+
+        ' コマンド文字列を実行する
+        ret = mciSendString(command, returnstring, 0, 0)
+
+    End Sub
+
+    Public Sub Voice_Stop()
+
+        If VoicePlaying Then
+            ' Disabled first so a pending tick cannot repeat the close and delete.
+            VoicePlayCheckTimer.Enabled = False
+            Dim ret As Integer
+            Dim command As String = "stop Voice"
+            Dim returnstring As String = ""
+            Dim pos As Integer
+            Dim ext As String
+
+            ' コマンド文字列を実行する
+            ret = mciSendString(command, returnstring, 0, 0)
+
+            returnstring = "close Voice"
+            command = ""
+
+            ' コマンド文字列を実行する
+            ret = mciSendString(returnstring, command, 0, 0)
+
+            If ErrFileName = "Nothing" Then
+
+                My.Computer.FileSystem.DeleteFile(MainForm.VoiceTempFolderPath & "\" & _
+                                                  VoiceFileName)
+
+                If My.Computer.FileSystem.FileExists(MainForm.VoiceTempFolderPath & "\" & _
+                                                     VoiceFileName) Then
+
+                    ErrFileName = VoiceFileName
+                End If
+            Else
+                pos = VoiceFileName.LastIndexOf(".")
+
+                If pos > -1 Then
+                    ext = VoiceFileName.Substring(pos).ToLower
+
+                    Select Case ext
+                        Case ".mp3"
+                        Case Else
+                            My.Computer.FileSystem.DeleteFile(MainForm.VoiceTempFolderPath & "\" & _
+                                                              VoiceFileName)
+                    End Select
+                End If
+
+            End If
+
+            VoicePlaying = False
+            VoiceFileName = "Nothing"
+        End If
+    End Sub
+
+    Private Sub VoicePlayCheckTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles VoicePlayCheckTimer.Tick
+        Dim ret As Integer
+        Dim buf As String = New String(Chr(0), 255)
+        Dim r As String
+        Dim command As String
+
+        command = "status Voice mode"
+        ret = mciSendString(command, buf, Len(buf), 0)
+        r = Replace(buf, Chr(0), "")
+
+        ' After a natural end this does the same cleanup as Voice_Stop and clears VoicePlaying, so
+        ' a later Voice_Stop does nothing.
+        If r = "stopped" Then
+            VoicePlayCheckTimer.Enabled = False
+            command = "close Voice"
+            ret = mciSendString(command, "", 0, 0)
+
+            If ErrFileName = "Nothing" Then
+
+                My.Computer.FileSystem.DeleteFile(MainForm.VoiceTempFolderPath & "\" & _
+                                                  VoiceFileName)
+
+                If My.Computer.FileSystem.FileExists(MainForm.VoiceTempFolderPath & "\" & _
+                                                     VoiceFileName) Then
+
+                    ErrFileName = VoiceFileName
+                End If
+            Else
+                Dim pos As Integer
+                Dim ext As String
+
+                pos = VoiceFileName.LastIndexOf(".")
+
+                If pos > -1 Then
+                    ext = VoiceFileName.Substring(pos).ToLower
+
+                    Select Case ext
+                        Case ".mp3"
+                        Case Else
+                            My.Computer.FileSystem.DeleteFile(MainForm.VoiceTempFolderPath & "\" & _
+                                                              VoiceFileName)
+                    End Select
+                End If
+
+            End If
+
+            VoicePlaying = False
+            VoiceFileName = "Nothing"
+        End If
+    End Sub
+
+#End Region
+
+End Class
