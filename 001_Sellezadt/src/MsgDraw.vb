@@ -1,0 +1,2 @@
+Public Class MsgDraw
+End Class
