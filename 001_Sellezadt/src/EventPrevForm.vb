@@ -77,7 +77,7 @@ Public Class EventPrevForm
             Try
                 Me.Icon = New Icon(ps.IconImg)
             Catch ex As Exception
-                MessageBox.Show(MainForm.GetFileName(ps.IconImg, True) & " はアイコンとして使用できるピクチャではありません", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+                MessageBox.Show(ThumbnailSetForm.GetFileName(ps.IconImg, True) & " はアイコンとして使用できるピクチャではありません", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             End Try
         End If
 

@@ -39,7 +39,7 @@ Public Class StaffrollPrevForm
             Try
                 Me.Icon = New Icon(ps.IconImg)
             Catch ex As Exception
-                MessageBox.Show(MainForm.GetFileName(ps.IconImg, True) + " はアイコンとして使用できるピクチャではありません", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show(ThumbnailSetForm.GetFileName(ps.IconImg, True) + " はアイコンとして使用できるピクチャではありません", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
 

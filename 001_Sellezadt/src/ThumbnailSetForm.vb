@@ -333,7 +333,7 @@ Public Class ThumbnailSetForm
     End Sub
 
     '//パス中のファイル名を抽出する
-    Public Function GetFileName(ByVal FilePath As String, Optional ByVal TransparentInfoDel As Boolean = True) As String
+    Public Shared Function GetFileName(ByVal FilePath As String, Optional ByVal TransparentInfoDel As Boolean = True) As String
         ' The literal text "Nothing" and the empty string are returned unchanged.
         If Not FilePath = "Nothing" And Not FilePath = "" Then
             'ファイルパスリストからファイル名のみを取り出す
@@ -351,7 +351,7 @@ Public Class ThumbnailSetForm
             Else
                 TempString = FilePath
             End If
-            Dim si As Integer = TempString.LastIndexOf("\")
+            Dim si As Integer = TempString.LastIndexOfAny("\/".ToCharArray())
             Dim Stemp As String = TempString.Substring(si + 1)
             Return Stemp
         End If
@@ -371,7 +371,7 @@ Public Class ThumbnailSetForm
 
         If ImageSetForm.OkBtnClickFlag Then
             _Thumbnail_Img = ImageSetForm.FilePath
-            Thumbnail_ImgTxt.Text = MainForm.GetFileName(_Thumbnail_Img, True)
+            Thumbnail_ImgTxt.Text = ThumbnailSetForm.GetFileName(_Thumbnail_Img, True)
         End If
 
         'ダイアログの開放

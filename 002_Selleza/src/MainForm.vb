@@ -5590,4 +5590,12 @@ JUML1:
 
 #End Region
 
+    'TODO(issue 2): 未実装
+    Private Sub SetCtrlProperty()
+    End Sub
+
+    'TODO(issue 2): 未実装
+    Private Sub DrawSelectStr()
+    End Sub
+
 End Class

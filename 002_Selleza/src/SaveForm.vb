@@ -587,4 +587,8 @@ Public Class SaveForm
 
     End Sub
 
+    'TODO(issue 2): 未実装
+    Private Sub DrawSaveStr()
+    End Sub
+
 End Class

@@ -1,0 +1,24 @@
+#!/usr/bin/env bash
+# bash run.sh test            installs what is missing, builds both programs and runs all tests
+# bash run.sh editor          starts the editor
+# bash run.sh player [FOLDER] starts the player in a built game folder (default: build/)
+set -eu
+top=$(cd "$(dirname "$0")" && pwd)
+export MONO_IOMAP=all
+export PATH="$top/stubs/bin:$PATH"
+x() { if [ -n "${DISPLAY:-}" ]; then "$@"; else xvfb-run -a -s "-screen 0 1280x1024x24" "$@"; fi; }
+
+case "${1:-test}" in
+test)
+    if ! command -v mono >/dev/null || ! command -v xvfb-run >/dev/null; then
+        apt-get update -qq && apt-get install -y -qq mono-complete xvfb >/dev/null
+    fi
+    dotnet build "$top/tests/SellezaTests/SellezaTests.vbproj" -nologo -v q
+    cd "$top/tests/SellezaTests/bin"
+    x mono xunit.console.exe SellezaTests.dll -noshadow -parallel none
+    ;;
+editor)
+    cd "$top/build" && x mono Sellezadt.exe ;;
+player)
+    cd "${2:-$top/build}" && x mono Selleza.exe ;;
+esac

@@ -1,0 +1,6 @@
+Public Class SmokeTests
+    <Fact>
+    Public Sub Builds()
+        Assert.NotNull(New Selleza_dt.ProjectSetting)
+    End Sub
+End Class
