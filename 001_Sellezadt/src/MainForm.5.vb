@@ -8,4 +8,10 @@ Partial Public Class MainForm
     Private Sub SetTittleCtrl()
     End Sub
 
+    ''' <summary>
+    ''' 音量・メッセージ速度のトラックバーの値をpsに格納する（保存・ビルド前に呼ぶ）
+    ''' </summary>
+    Private Sub StoreTrackBarValue()
+    End Sub
+
 End Class
