@@ -5,4 +5,5 @@ Public Class AppSetting
     Public ImgFilterIndex As Short
     Public SoundFilterIndex As Short
     Public UserInfo As String
+    Public BuildFolderPath As String
 End Class
