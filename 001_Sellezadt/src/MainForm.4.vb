@@ -93,7 +93,9 @@ Partial Public Class MainForm
     ''' アプリケーション設定ファイルのパス（ユーザーのアプリケーションデータフォルダ）
     ''' </summary>
     Private Function AppSettingFilePath() As String
-        Return System.IO.Path.Combine(Application.UserAppDataPath, "AppSetting.xml")
+        Dim FolderPath As String = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Sellezadt")
+        My.Computer.FileSystem.CreateDirectory(FolderPath)
+        Return System.IO.Path.Combine(FolderPath, "AppSetting.xml")
     End Function
 
     ''' <summary>
