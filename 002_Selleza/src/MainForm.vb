@@ -90,13 +90,13 @@ Public Class MainForm
     '''　暗号化キー生成用一次コード
     ''' </summary>
     ''' <remarks></remarks>
-    Dim PrimaryCode As String = "YOUR_PRIMARY_CODE"
+    Dim PrimaryCode As String = "95a59c9acfb794889ec9"
 
     ''' <summary>
     '''　暗号化キー生成用二次コード
     ''' </summary>
     ''' <remarks></remarks>
-    Dim SecondaryCode As String = "YOUR_SECONDARY_CODE"
+    Dim SecondaryCode As String = "8fa6cabdc690b8a7ac93c988beccb1"
 
     ''' <summary>
     ''' 暗号化キー
@@ -1643,6 +1643,9 @@ Public Class MainForm
     ''' <remarks></remarks>
     Private Sub MainForm_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
 
+        ' Mono still raises Shown after Load has closed the form for want of Data.
+        If IsDisposed Then Exit Sub
+
         ' With a PR image, the title waits for PR_FadeOutTimer (3000 ms), and MeStartingFlag stays
         ' False until then.
         If GameSetting.PRFlag Then
@@ -1664,6 +1667,40 @@ Public Class MainForm
 #End Region
 
 #Region "初期配置"
+
+    ''' <summary>
+    ''' ファイルから引き出した設定を元に各々フォーム上のコントロール配置処理
+    ''' </summary>
+    ''' <remarks></remarks>
+    Private Sub SetCtrlProperty()
+
+        ' Places in design units, which ControlResize scales by DrawRatio, as the editor lays them
+        ' out at ratio r (480 high 1, 600 high 1.25, else 1.6): at 640x480 the message
+        ' window is (12, 383) 523x85 with the face box (543, 383) 85x85 to its right, the staff roll
+        ' (49, 59) 535x360, and the stands stand on the bottom edge centred on W/2, W/4 and 3W/4.
+        Dim W As Integer = GameSetting.Resol_Size.Width
+        Dim H As Integer = GameSetting.Resol_Size.Height
+        Dim r As Double = If(H = 480, 1, If(H = 600, 1.25, 1.6))
+
+        GameSetting.MsgWnd_Point = New Point(12 * r, H - 97 * r)
+        GameSetting.MsgWnd_Size = New Size(W - 117 * r, 85 * r)
+        GameSetting.FacePic_Point = New Point(W - 97 * r, GameSetting.MsgWnd_Point.Y)
+        GameSetting.FacePic_Size = New Size(85 * r, 85 * r)
+
+        GameSetting.Staffroll_Point = New Point(49 * r, 59 * r)
+        GameSetting.Staffroll_Size = New Size(W - 105 * r, 360 * r)
+
+        Dim sw As Integer = GameSetting.StandPic_Size.Width
+        Dim sy As Integer = H - GameSetting.StandPic_Size.Height
+        GameSetting.StandPic_Point = New Point() {New Point(W / 2 - sw / 2, sy), New Point(W / 4 - sw / 2, sy), New Point(W * 3 / 4 - sw / 2, sy)}
+
+        ' SavePic_MouseMove tests 16 slots. The list bitmap grows with the message font, and the
+        ' dialog adds the 6x27 border that FormResize allows for the main window.
+        GameSetting.SaveCount = 16
+        GameSetting.SavePic_Size = New Size(324 * r, 278 * r)
+        GameSetting.SaveForm_Size = New Size(GameSetting.SavePic_Size.Width + 6, GameSetting.SavePic_Size.Height + 27)
+
+    End Sub
 
     ''' <summary>
     '''  各種フォームのタイトル描画に必要なコントロールをタイトル背景に配置する
@@ -3476,6 +3513,48 @@ JUML1:
             End If
 
         End If
+
+    End Sub
+
+    ''' <summary>
+    ''' 選択肢展開：選択肢文字列の描画位置・サイズを決めて描画
+    ''' </summary>
+    ''' <remarks></remarks>
+    Private Sub DrawSelectStr()
+
+        ' A reveal still running would draw its text over the choices at its next tick.
+        md_MsgWnd.DrawMsgTimer.Enabled = False
+        md_MsgWnd.MW_Drawing = False
+
+        ReDim SelectStrPoint(SelectStr.GetLength(0) - 1)
+        ReDim SelectStrSize(SelectStr.GetLength(0) - 1)
+
+        ' One choice a row in the unscaled TempMsgWndPic, from the margin corner down, 2 px apart
+        ' like MsgDraw's rows; a choice wider than the window is cut with "...". Normal play
+        ' starts on the first choice, album play on the first one whose label was reached, or on
+        ' none (-1) when no label was.
+        Dim g As Graphics = Graphics.FromImage(New Bitmap(1, 1))
+        Dim y As Integer = GameSetting.MW_Margin
+        ChoiceSelectNo = -1
+        For i As Integer = 0 To SelectStr.GetLength(0) - 1
+
+            SelectStr(i, 0) = ModificationStr(g, GameSetting.MW_Font, SelectStr(i, 0), TempMsgWndPic.Width - GameSetting.MW_Margin * 2)
+            SelectStrSize(i) = TextRenderer.MeasureText(g, SelectStr(i, 0), GameSetting.MW_Font, New Size(), TextFormatFlags.NoPrefix)
+            SelectStrPoint(i) = New Point(GameSetting.MW_Margin, y)
+            y += SelectStrSize(i).Height + 2
+
+            If ChoiceSelectNo = -1 And (Not ExtraPlayFlag OrElse CBool(SelectStr(i, 2))) Then
+
+                ChoiceSelectNo = i
+
+            End If
+
+        Next
+        g.Dispose()
+
+        SelectBlink = True
+        SelectFlag = True
+        Call DrawSelectStrRect()
 
     End Sub
 
@@ -5589,13 +5668,5 @@ JUML1:
     End Sub
 
 #End Region
-
-    'TODO(issue 2): 未実装
-    Private Sub SetCtrlProperty()
-    End Sub
-
-    'TODO(issue 2): 未実装
-    Private Sub DrawSelectStr()
-    End Sub
 
 End Class

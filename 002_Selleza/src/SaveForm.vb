@@ -333,6 +333,25 @@ Public Class SaveForm
 
     End Sub
 
+    'SaveStr描画（各スロットの描画位置・サイズを決定）
+    Private Sub DrawSaveStr()
+
+        ' The slots share the height inside the margins of the unscaled TempSavePic, one row each
+        ' from the top, as wide as the space inside the margins, so the rows meet and the pointer
+        ' anywhere on a row picks it. A row too wide is cut by ModificationStr.
+        Dim g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(New System.Drawing.Bitmap(1, 1))
+        Dim RowHeight As Integer = (TempSavePic.Height - GameSetting.MW_Margin * 2) \ GameSetting.SaveCount
+        For i As Integer = 0 To GameSetting.SaveCount - 1
+            SaveStr(i) = ModificationStr(g, GameSetting.MW_Font, SaveStr(i), TempSavePic.Width - GameSetting.MW_Margin * 2)
+            SaveStrSize(i) = New System.Drawing.Size(TempSavePic.Width - GameSetting.MW_Margin * 2, RowHeight)
+            SaveStrPoint(i) = New System.Drawing.Point(GameSetting.MW_Margin, GameSetting.MW_Margin + i * RowHeight)
+        Next
+        g.Dispose()
+
+        DrawSaveStrRect()
+
+    End Sub
+
     'SaveStr_Rect描画
     Private Sub DrawSaveStrRect()
 
@@ -585,10 +604,6 @@ Public Class SaveForm
             Me.Close()
         End If
 
-    End Sub
-
-    'TODO(issue 2): 未実装
-    Private Sub DrawSaveStr()
     End Sub
 
 End Class
