@@ -200,7 +200,7 @@ Public Class ImageSetForm
                 retFlag = PrevIconDrawing(TempFilePath)
             End If
             ' The folder is remembered even when the preview below fails.
-            CurrentFolderPath = TempFilePath.Remove(TempFilePath.LastIndexOf("\"))
+            CurrentFolderPath = TempFilePath.Remove(TempFilePath.LastIndexOfAny("\/".ToCharArray()))
             MainForm.aps.CurrentRefFolderPath = CurrentFolderPath
 
             'プレビュー成否判定
@@ -260,7 +260,7 @@ Public Class ImageSetForm
             'その際ロードしたイメージをサイズを合わせて縮小して貼り付ける
             g = Graphics.FromImage(TempPrevPic.Image)
             'イメージのロード
-            dstImg = Image.FromFile(FilePath)
+            dstImg = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(FilePath)))
             '透過色を設定
             If TransparentOptCheck.Checked Then dstImg.MakeTransparent(dstImg.GetPixel(0, 0))
             '縮小して貼り付け
@@ -293,7 +293,7 @@ Public Class ImageSetForm
         Try
 
             'イメージのロード
-            i = Image.FromFile(FilePath)
+            i = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(FilePath)))
 
             'サイズを設定
             p1.Width = i.Width

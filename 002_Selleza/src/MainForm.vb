@@ -632,7 +632,7 @@ Public Class MainForm
 
         Dim CharPos As Integer
         Dim fn As String
-        CharPos = My.Application.Info.DirectoryPath.LastIndexOf("\")
+        CharPos = My.Application.Info.DirectoryPath.LastIndexOfAny("\/".ToCharArray())
         ' The player's folder name keys the per-user data, so two games in folders with the same
         ' name share one Save.dat. SetEventAdminInfo then rebuilds it whenever the game title
         ' differs. A folder name that comes out empty falls back to Game.

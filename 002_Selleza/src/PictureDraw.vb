@@ -33,7 +33,7 @@ Public Class PictureDraw
                 ' The decrypted copy is read from the temp folder under the same name and deleted
                 ' once drawn.
                 RestoredFileName = MainForm.TempFolderPath + "\" + FileName
-                DrawBmp = Image.FromFile(RestoredFileName)
+                DrawBmp = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(RestoredFileName)))
                 If TransParentFlag Then
                     ' Every pixel matching the top-left pixel's colour becomes transparent.
                     DrawBmp.MakeTransparent(DrawBmp.GetPixel(0, 0))
