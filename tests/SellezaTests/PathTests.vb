@@ -6,13 +6,12 @@ Public Class PathTests
     Private ReadOnly d As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
 
     ''' <summary>A red PNG at d/p.png.</summary>
-    Private Function RedPng() As String
+    Private Sub RedPng()
         Using b As New Bitmap(8, 8)
             Graphics.FromImage(b).Clear(Color.Red)
             b.Save(d & "/p.png", Imaging.ImageFormat.Png)
         End Using
-        Return d & "/p.png"
-    End Function
+    End Sub
 
     <Fact>
     Public Sub PlayerLoadsEncryptedImage()
