@@ -760,6 +760,30 @@ Public Class EventPrevForm
         End If
     End Sub
 
+    ''' <summary>
+    ''' 選択肢をメッセージウィンドウに描画する．各選択肢は枠内の幅に収まるよう ModificationStr で補正し，
+    ''' 1行ずつ上から並べ，その位置と大きさを SelectStrPoint / SelectStrSize に格納する
+    ''' </summary>
+    Private Sub DrawSelectStr()
+        Dim g As Graphics = MsgWndPic.CreateGraphics
+        Dim DrawPoint As New Point(md_MsgWnd.MW_Margin, md_MsgWnd.MW_Margin)
+
+        ReDim SelectStrPoint(SelectStr.GetLength(0) - 1)
+        ReDim SelectStrSize(SelectStr.GetLength(0) - 1)
+
+        For i As Integer = 0 To SelectStr.GetLength(0) - 1
+            SelectStr(i, 0) = ModificationStr(g, md_MsgWnd.fnt, SelectStr(i, 0), MsgWndPic.Width - md_MsgWnd.MW_Margin * 2)
+            SelectStrSize(i) = TextRenderer.MeasureText(g, SelectStr(i, 0), md_MsgWnd.fnt, New Size(), TextFormatFlags.NoPrefix)
+            SelectStrPoint(i) = DrawPoint
+            ' 行間は MsgDraw と同じく2ピクセル
+            DrawPoint.Y += SelectStrSize(i).Height + 2
+        Next
+
+        g.Dispose()
+
+        DrawSelectStrRect()
+    End Sub
+
     Private Sub DrawSelectStrRect()
         With MsgWndPic
             '使用していたイメージを削除する

@@ -15,6 +15,70 @@ Public Class ExtraPrevForm
         AddHandler Me.Load, AddressOf ExtraPrevForm_Load
     End Sub
 
+    ''' <summary>
+    ''' ページ（サムネイル9枚ごと，無くても1ページ）の背景・ページ表示・PREV/NEXTリンクとサムネイルを作り，BGMを再生する．
+    ''' サムネイルの位置と大きさは，メインフォームのおまけ画面にある同じ並びのサムネイルに合わせる
+    ''' </summary>
+    Private Sub ExtraPrevForm_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim ThumbnailCount As Integer = GetItemCount(ps.ThumbnailSetting)
+        Dim Items As String = ps.ThumbnailSetting, Item As String, ItemIndex As Integer
+
+        Me.Size = New Size(ps.Resol_Width + 6, ps.Resol_Height + 27)
+
+        PageCount = Math.Max((ThumbnailCount + 8) \ 9, 1)
+        ReDim ExtraBgPic(PageCount - 1), SelectPageLabel(PageCount - 1), PrevPageLinkLabel(PageCount - 1), NextPageLinkLabel(PageCount - 1)
+        For i As Integer = 0 To PageCount - 1
+            MakeExtraBgPic(ExtraBgPic(i), "ExtraBgPic_", i)
+            MakeSelectPageLabel(SelectPageLabel(i), "SelectPageLabel_", i)
+            MakePageLinkLabel(PrevPageLinkLabel(i), "PrevPageLinkLabel_", i)
+            MakePageLinkLabel(NextPageLinkLabel(i), "NextPageLinkLabel_", i)
+            PrevPageLinkLabel(i).Visible = i > 0
+            NextPageLinkLabel(i).Visible = i < PageCount - 1
+            AddHandler PrevPageLinkLabel(i).MouseUp, AddressOf PrevPageLinkLabel_MouseUp
+            AddHandler NextPageLinkLabel(i).MouseUp, AddressOf NextPageLinkLabel_MouseUp
+            ExtraBgPic(i).Controls.AddRange(New Control() {SelectPageLabel(i), PrevPageLinkLabel(i), NextPageLinkLabel(i)})
+        Next
+        Me.Controls.AddRange(ExtraBgPic)
+
+        '背景画像は全ページ共通
+        PictureDraw.PrevLoadPicture(TempExtraBgPic, ps.ExtraBgImg)
+        For i As Integer = 0 To PageCount - 1
+            ImageCopy(TempExtraBgPic, ExtraBgPic(i))
+        Next
+
+        ' ThumbnailSetting は "<画像パス :ラベル名,行番号>" を ">,<" でつないだもの
+        ReDim ThumbnailPic(ThumbnailCount - 1), Ro_ThumbnailPic(ThumbnailCount - 1), ThumbnailAddPageIndex(ThumbnailCount - 1)
+        If ThumbnailCount > 0 Then Items = Items.Substring(1, Items.Length - 2)
+        For i As Integer = 0 To ThumbnailCount - 1
+            ItemIndex = Items.IndexOf(">,<")
+            If ItemIndex > -1 Then
+                Item = Items.Remove(ItemIndex)
+                Items = Items.Substring(ItemIndex + 3)
+            Else
+                Item = Items
+            End If
+
+            With MainForm.ThumbnailPic(i Mod 9)
+                MakeThumbnailPic(ThumbnailPic(i), "ThumbnailPic_", .Location, .Size, True, i)
+                MakeThumbnailPic(Ro_ThumbnailPic(i), "Ro_ThumbnailPic_", .Location, .Size, False, i)
+            End With
+            ThumbnailAddPageIndex(i) = i \ 9
+            ' 先に置いた Ro_ThumbnailPic が上に重なる
+            ExtraBgPic(i \ 9).Controls.Add(Ro_ThumbnailPic(i))
+            ExtraBgPic(i \ 9).Controls.Add(ThumbnailPic(i))
+            AddHandler ThumbnailPic(i).MouseHover, AddressOf ThumbnailPic_MouseHover
+            DrawThumbnailPic(Item.Remove(Item.LastIndexOf(" :")), i)
+        Next
+
+        ExtraBgPic(0).Visible = True
+        SelectPageIndex = 0
+        SelectThumbnailIndex = 0
+        If ThumbnailCount > 0 Then ThumbnailChange()
+
+        ms = New MciSound(ps)
+        ms.BGM_Play(ps.ExtraBGM, True)
+    End Sub
+
     Private Sub ExtraPrevForm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         For i As Integer = 0 To PageCount - 1
             ' This runs in Shown rather than when the labels are built, so each AutoSize label

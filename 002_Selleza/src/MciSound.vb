@@ -1,18 +1,7 @@
-Public Class MciSound
-
-    Private Declare Function mciSendString Lib "winmm.dll" Alias "mciSendStringA" ( _
-        ByVal lpstrCommand As String, _
-        ByVal lpstrReturnString As String, _
-        ByVal uReturnLength As Integer, _
-        ByVal hwndCallback As Integer) As Integer
+Partial Public Class MciSound
 
     Private WithEvents BGMLoopTimer As Timer = New Timer
-    Private WithEvents SEPlayCheckTimer As Timer = New Timer
     Private WithEvents VoicePlayCheckTimer As Timer = New Timer
-
-    Public BGMPlaying As Boolean = False
-    Public SEPlaying As Boolean = False
-    Public VoicePlaying As Boolean = False
 
     ''' <summary>
     ''' The string "Nothing" marks "no file" throughout this class, so a file literally named that
@@ -45,10 +34,6 @@ Public Class MciSound
     ''' again. Passing "Nothing" only stops.
     ''' </summary>
     Public Sub BGM_Play(ByVal FileName As String, ByVal Looping As Boolean)
-        Dim ret As Integer
-        Dim command As String
-        Dim returnstring As String
-
         BGM_Stop()
         If FileName = "Nothing" Then Exit Sub
 
@@ -99,36 +84,14 @@ Public Class MciSound
             End If
 
         End If
-        ' The path is quoted so spaces in folder names do not split the command, and mpegvideo is
-        ' the device type that accepts the "repeat" flag used below.
-        command = String.Format("open ""{0}"" type mpegvideo alias BGM", MainForm.BGMTempFolderPath & "\" & FileName)
-        returnstring = ""
-
-        ' コマンド文字列を実行する
-        ret = mciSendString(command, returnstring, 0, 0)
         ' On failure nothing is marked as playing, so the next Stop skips cleanup and the
         ' decrypted copy stays in the temp folder.
-        If ret = 0 Then
-            If Looping = True Then
-                returnstring = "play BGM repeat"
-                command = ""
-                ret = mciSendString(returnstring, command, 0, 0)
-            Else
-                returnstring = "play BGM"
-                command = ""
-                ret = mciSendString(returnstring, command, 0, 0)
-            End If
-
+        If MciPlay("BGM", MainForm.BGMTempFolderPath & "\" & FileName, FileName, Looping) Then
             BGMPlaying = True
             ' Keeps the name actually opened, including any "_" suffix, so Stop deletes the right
             ' file.
             BGMFileName = FileName
             BGM_SetVolume()
-
-        Else
-            MessageBox.Show("指定ファイル（" & FileName & "）を再生できません" & vbCrLf _
-                            & "ファイルは有効なサウンドファイルではありません", _
-                            "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
 
     End Sub
@@ -151,21 +114,10 @@ Public Class MciSound
 
         ' Only acts while a track is marked as playing, so a second call does nothing.
         If BGMPlaying Then
-            Dim ret As Integer
-            Dim command As String = "stop BGM"
-            Dim returnstring As String = ""
             Dim pos As Integer
             Dim ext As String
 
-            ' コマンド文字列を実行する
-            ret = mciSendString(command, returnstring, 0, 0)
-
-            ' MCI keeps the file open until close, so close must come before the delete below.
-            returnstring = "close BGM"
-            command = ""
-
-            ' コマンド文字列を実行する
-            ret = mciSendString(returnstring, command, 0, 0)
+            MciStop("BGM")
 
             If ErrFileName = "Nothing" Then
 
@@ -211,34 +163,16 @@ Public Class MciSound
     ''' file cleanup.
     ''' </summary>
     Public Sub SE_Play(ByVal FileName As String)
-        Dim ret As Integer
-        Dim command As String
-        Dim returnstring As String
-
         SE_Stop()
         If FileName = "Nothing" Then Exit Sub
 
-        command = String.Format("open ""{0}"" type mpegvideo alias SE", MainForm.DataFolderPath & "\SE\" & FileName)
-        returnstring = ""
-
-        ' コマンド文字列を実行する
-        ret = mciSendString(command, returnstring, 0, 0)
-        If ret = 0 Then
-            returnstring = "play SE"
-            command = ""
-            ret = mciSendString(returnstring, command, 0, 0)
-
+        If MciPlay("SE", MainForm.DataFolderPath & "\SE\" & FileName, FileName, False) Then
             SEPlaying = True
             SE_SetVolume()
 
             ' Polled so the alias is closed once the effect ends and the next open succeeds. The
             ' interval is never set, so it runs at the Timer default of 100 ms.
             SEPlayCheckTimer.Enabled = True
-
-        Else
-            MessageBox.Show("指定ファイル（" & FileName & "）を再生できません" & vbCrLf _
-                            & "ファイルは有効なサウンドファイルではありません", _
-                            "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
 
     End Sub
@@ -253,51 +187,6 @@ Public Class MciSound
 
     End Sub
 
-    Public Sub SE_Stop()
-
-        If SEPlaying Then
-            ' Disabled first so a pending tick cannot close the alias a second time.
-            SEPlayCheckTimer.Enabled = False
-
-            Dim ret As Integer
-            Dim command As String = "stop SE"
-            Dim returnstring As String = ""
-
-            ' コマンド文字列を実行する
-            ret = mciSendString(command, returnstring, 0, 0)
-
-            returnstring = "close SE"
-            command = ""
-
-            ' コマンド文字列を実行する
-            ret = mciSendString(returnstring, command, 0, 0)
-
-            SEPlaying = False
-        End If
-
-    End Sub
-
-    Private Sub SEPlayCheckTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SEPlayCheckTimer.Tick
-        Dim ret As Integer
-        ' MCI writes the status into this 255-character buffer, and the unused tail stays Chr(0)
-        ' and is stripped before the compare.
-        Dim buf As String = New String(Chr(0), 255)
-        Dim r As String
-        Dim command As String
-
-        command = "status SE mode"
-        ret = mciSendString(command, buf, Len(buf), 0)
-        r = Replace(buf, Chr(0), "")
-
-        ' Only the exact mode "stopped" ends playback, and any other mode keeps the timer polling.
-        If r = "stopped" Then
-            SEPlayCheckTimer.Enabled = False
-            command = "close SE"
-            ret = mciSendString(command, "", 0, 0)
-            SEPlaying = False
-        End If
-    End Sub
-
 #End Region
 
 #Region "Voiceに関する処理"
@@ -307,10 +196,6 @@ Public Class MciSound
         ' Checked before Voice_Stop, so with voice turned off a call leaves any clip already
         ' playing untouched.
         If GameSetting.VoiceOpt = False Then Exit Sub
-
-        Dim ret As Integer
-        Dim command As String
-        Dim returnstring As String
 
         Voice_Stop()
         If FileName = "Nothing" Then Exit Sub
@@ -354,18 +239,7 @@ Public Class MciSound
             End If
         End If
 
-        command = String.Format("open ""{0}"" type mpegvideo alias Voice", MainForm.VoiceTempFolderPath & "\" & FileName)
-
-        returnstring = ""
-
-        ' コマンド文字列を実行する
-        ret = mciSendString(command, returnstring, 0, 0)
-        If ret = 0 Then
-
-            returnstring = "play Voice"
-            command = ""
-            ret = mciSendString(returnstring, command, 0, 0)
-
+        If MciPlay("Voice", MainForm.VoiceTempFolderPath & "\" & FileName, FileName, False) Then
             VoicePlaying = True
             VoiceFileName = FileName
             Voice_SetVolume()
@@ -373,12 +247,6 @@ Public Class MciSound
             ' Polled once a second, and the tick closes the alias and removes the temp copy when
             ' the clip ends.
             VoicePlayCheckTimer.Enabled = True
-
-
-        Else
-            MessageBox.Show("指定ファイル（" & FileName & "）を再生できません" & vbCrLf _
-                            & "ファイルは有効なサウンドファイルではありません", _
-                            "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
 
     End Sub
@@ -398,20 +266,10 @@ Public Class MciSound
         If VoicePlaying Then
             ' Disabled first so a pending tick cannot repeat the close and delete.
             VoicePlayCheckTimer.Enabled = False
-            Dim ret As Integer
-            Dim command As String = "stop Voice"
-            Dim returnstring As String = ""
             Dim pos As Integer
             Dim ext As String
 
-            ' コマンド文字列を実行する
-            ret = mciSendString(command, returnstring, 0, 0)
-
-            returnstring = "close Voice"
-            command = ""
-
-            ' コマンド文字列を実行する
-            ret = mciSendString(returnstring, command, 0, 0)
+            MciStop("Voice")
 
             If ErrFileName = "Nothing" Then
 
