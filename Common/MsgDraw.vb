@@ -1,5 +1,5 @@
 ''' <summary>
-''' MsgDrawの共用部分（プレイヤーとエディタの両方でコンパイルされる）：折り返し・影付きの文字描画と1文字ずつの表示
+''' MsgDrawの共用部分（プレイヤーとエディタの両方でコンパイルされる）：折り返し・影付きの文字描画，1文字ずつの表示，選択肢の配置
 ''' </summary>
 Partial Public Class MsgDraw
 
@@ -175,6 +175,81 @@ Partial Public Class MsgDraw
             MsgWndPic.Image = .Image
         End With
     End Sub
+
+    ''' <summary>
+    ''' 選択肢の配置：表示中の文字送りを止め，SelectStr(i, 0)を一時描画用PictureBoxの幅に収まるよう
+    ''' ModificationStrで詰めて，余白の内側の左上から1行ずつ，DrawMsgStrの行と同じく2ピクセル空けて
+    ''' 並べた位置と大きさをSelectStrPoint / SelectStrSizeに入れる
+    ''' </summary>
+    Public Sub LayoutSelectStr(ByVal SelectStr(,) As String, ByRef SelectStrPoint() As Point, ByRef SelectStrSize() As Size)
+
+        ' A reveal still running would draw its text over the choices at its next tick.
+        DrawMsgTimer.Enabled = False
+        MW_Drawing = False
+
+        ReDim SelectStrPoint(SelectStr.GetLength(0) - 1)
+        ReDim SelectStrSize(SelectStr.GetLength(0) - 1)
+
+        Dim g As Graphics = Graphics.FromImage(New Bitmap(1, 1))
+        Dim y As Integer = MW_Margin
+        For i As Integer = 0 To SelectStr.GetLength(0) - 1
+            SelectStr(i, 0) = ModificationStr(g, fnt, SelectStr(i, 0), TempMsgWndPic.Width - MW_Margin * 2)
+            SelectStrSize(i) = TextRenderer.MeasureText(g, SelectStr(i, 0), fnt, New Size(), TextFormatFlags.NoPrefix)
+            SelectStrPoint(i) = New Point(MW_Margin, y)
+            y += SelectStrSize(i).Height + 2
+        Next
+        g.Dispose()
+
+    End Sub
+
+    ''' <summary>
+    ''' メッセージ枠内の描画文字列を適正なものへ修正する
+    ''' </summary>
+    ''' <param name="g">修正処理を行うGraphicsオブジェクト</param>
+    ''' <param name="fnt">計測対象Fontインスタンス</param>
+    ''' <param name="s">計測対象String</param>
+    ''' <param name="DrawSize_Width">Graphicsに於ける描画可能領域Size</param>
+    ''' <returns></returns>
+    ''' <remarks></remarks>
+    Private Shared Function ModificationStr(ByVal g As Graphics, ByVal fnt As Font, ByVal s As String, ByVal DrawSize_Width As Integer) As String
+
+        Dim r As Integer
+        Dim TextChange As Boolean
+        Dim TextSize As Size
+        Dim TempSize As New Size()
+        TextSize = TextRenderer.MeasureText(g, s, fnt, TempSize, TextFormatFlags.NoPrefix)
+
+        r = s.Length - 1
+        TextChange = False
+
+        ' Drops the last character until the text fits, then drops one more and appends "...". For
+        ' example, if "abcdef" first fits as "abcd", the result is "abc...". A text that never
+        ' fits ends as "...".
+        Do While TextSize.Width > DrawSize_Width
+
+            TextChange = True
+
+            If r <= 0 Then
+
+                Exit Do
+
+            End If
+
+            s = s.Remove(r)
+            TextSize = TextRenderer.MeasureText(g, s, fnt, TempSize, TextFormatFlags.NoPrefix)
+            r = s.Length - 1
+
+        Loop
+
+        If TextChange Then
+
+            s = s.Remove(r) + "..."
+
+        End If
+
+        Return s
+
+    End Function
 
     ''' <summary>
     ''' Turns every "&lt;br&gt;" into vbCr, 4 being its length, so "a&lt;br&gt;b" becomes "a", vbCr,

@@ -1,7 +1,21 @@
 ''' <summary>
-''' 画像効果（プレイヤーとエディタで共用）
+''' PictureDrawの共用部分（プレイヤーとエディタの両方でコンパイルされる）：画像ファイルの描画と画像効果
 ''' </summary>
 Partial Public Class PictureDraw
+
+    ''' <summary>
+    ''' 画像ファイルを p の大きさに引き伸ばして g に描く（TransParentFlag なら左上の色を透過）
+    ''' </summary>
+    Private Shared Sub DrawPictureFile(ByVal g As Graphics, ByVal p As PictureBox, ByVal FilePath As String, ByVal TransParentFlag As Boolean)
+        Dim DrawBmp As Bitmap = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(FilePath)))
+        If TransParentFlag Then
+            ' Every pixel matching the top-left pixel's colour becomes transparent.
+            DrawBmp.MakeTransparent(DrawBmp.GetPixel(0, 0))
+        End If
+        ' Stretched to the box size without keeping the aspect ratio.
+        g.DrawImage(DrawBmp, 0, 0, p.Width, p.Height)
+        DrawBmp.Dispose()
+    End Sub
 
     ''' <summary>
     ''' 画像をモノトーン素描き調にする

@@ -649,47 +649,6 @@ Public Class EventPrevForm
 
     End Sub
 
-    '==================================================================
-    '　文字列の補正
-    '  文字列の幅を計算する
-    '  指定の幅に直し、さらに ... を追加する
-    ' 　指定の幅と補正し、 ... を追加した文字列を返すため、
-    '  その後「 MsgDraw.DrawMsgChar」で１文字一気に描画する
-    '==================================================================
-    Private Function ModificationStr(ByVal g As Graphics, ByVal fnt As Font, ByVal s As String, ByVal DrawSize_Width As Integer) As String
-
-        Dim i As Integer, j As Size
-
-        'This function calculates the width of the drawing string.
-        'When the width of the string is larger than the frame,
-        'it modifies the string by (Considering pretension to word wrap)
-
-        j = TextRenderer.MeasureText(g, s, fnt, New Size(), TextFormatFlags.NoPrefix)
-        i = s.Length() - 1
-
-        Dim DotFlag As Boolean = False
-
-        ' Drops the last character until the text fits, then drops one more and appends "...". For
-        ' example, if "abcdef" first fits as "abcd", the result is "abc...". A text that never
-        ' fits ends as "...".
-        Do While j.Width > DrawSize_Width
-            DotFlag = True
-            If i <= 0 Then
-                Exit Do
-            End If
-            s = s.Remove(i)
-            j = TextRenderer.MeasureText(g, s, fnt, New Size(), TextFormatFlags.NoPrefix)
-            i = s.Length() - 1
-        Loop
-
-        If DotFlag Then
-            s = s.Remove(i) & "..."
-        End If
-
-        Return s
-
-    End Function
-
     ''' <summary>
     ''' Draws only the shadow. The caller draws the main text afterwards, offset by 1 pixel, so the
     ''' text sits above it.
@@ -761,26 +720,10 @@ Public Class EventPrevForm
     End Sub
 
     ''' <summary>
-    ''' 選択肢をメッセージウィンドウに描画する．各選択肢は枠内の幅に収まるよう ModificationStr で補正し，
-    ''' 1行ずつ上から並べ，その位置と大きさを SelectStrPoint / SelectStrSize に格納する
+    ''' 選択肢をメッセージウィンドウに描画する（並べ方は MsgDraw.LayoutSelectStr）
     ''' </summary>
     Private Sub DrawSelectStr()
-        Dim g As Graphics = MsgWndPic.CreateGraphics
-        Dim DrawPoint As New Point(md_MsgWnd.MW_Margin, md_MsgWnd.MW_Margin)
-
-        ReDim SelectStrPoint(SelectStr.GetLength(0) - 1)
-        ReDim SelectStrSize(SelectStr.GetLength(0) - 1)
-
-        For i As Integer = 0 To SelectStr.GetLength(0) - 1
-            SelectStr(i, 0) = ModificationStr(g, md_MsgWnd.fnt, SelectStr(i, 0), MsgWndPic.Width - md_MsgWnd.MW_Margin * 2)
-            SelectStrSize(i) = TextRenderer.MeasureText(g, SelectStr(i, 0), md_MsgWnd.fnt, New Size(), TextFormatFlags.NoPrefix)
-            SelectStrPoint(i) = DrawPoint
-            ' 行間は MsgDraw と同じく2ピクセル
-            DrawPoint.Y += SelectStrSize(i).Height + 2
-        Next
-
-        g.Dispose()
-
+        md_MsgWnd.LayoutSelectStr(SelectStr, SelectStrPoint, SelectStrSize)
         DrawSelectStrRect()
     End Sub
 

@@ -22,15 +22,7 @@ Partial Public Class PictureDraw
 
         Dim g As Graphics = Graphics.FromImage(p.Image)
         Try
-            ' GDI+は"\"区切りのパスを開けないため，ストリームから読み込む
-            Using fs As New IO.FileStream(FilePath, IO.FileMode.Open, IO.FileAccess.Read)
-                Dim DrawBmp As New Bitmap(fs)
-                If TransParentFlag Then
-                    DrawBmp.MakeTransparent(DrawBmp.GetPixel(0, 0))
-                End If
-                g.DrawImage(DrawBmp, 0, 0, p.Width, p.Height)
-                DrawBmp.Dispose()
-            End Using
+            DrawPictureFile(g, p, FilePath, TransParentFlag)
         Catch ex As Exception
             MessageBox.Show("指定ファイル（" & ThumbnailSetForm.GetFileName(FilePath) & "）を表示できません" & vbCrLf & "ファイルは有効なイメージファイルではありません", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

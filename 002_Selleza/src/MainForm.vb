@@ -3279,52 +3279,6 @@ JUML1:
     End Sub
 
     ''' <summary>
-    ''' メッセージ枠内の描画文字列を適正なものへ修正する
-    ''' </summary>
-    ''' <param name="g">修正処理を行うGraphicsオブジェクト</param>
-    ''' <param name="fnt">計測対象Fontインスタンス</param>
-    ''' <param name="s">計測対象String</param>
-    ''' <param name="DrawSize_Width">Graphicsに於ける描画可能領域Size</param>
-    ''' <returns></returns>
-    ''' <remarks></remarks>
-    Private Function ModificationStr(ByVal g As Graphics, ByVal fnt As Font, ByVal s As String, ByVal DrawSize_Width As Integer) As String
-
-        Dim r As Integer
-        Dim TextChange As Boolean
-        Dim TextSize As Size
-        Dim TempSize As New Size()
-        TextSize = TextRenderer.MeasureText(g, s, fnt, TempSize, TextFormatFlags.NoPrefix)
-
-        r = s.Length - 1
-        TextChange = False
-
-        Do While TextSize.Width > DrawSize_Width
-
-            TextChange = True
-
-            If r <= 0 Then
-
-                Exit Do
-
-            End If
-
-            s = s.Remove(r)
-            TextSize = TextRenderer.MeasureText(g, s, fnt, TempSize, TextFormatFlags.NoPrefix)
-            r = s.Length - 1
-
-        Loop
-
-        If TextChange Then
-
-            s = s.Remove(r) + "..."
-
-        End If
-
-        Return s
-
-    End Function
-
-    ''' <summary>
     ''' 影文字列描画
     ''' </summary>
     ''' <param name="g">描画対象Graphicsオブジェクト</param>
@@ -3522,26 +3476,12 @@ JUML1:
     ''' <remarks></remarks>
     Private Sub DrawSelectStr()
 
-        ' A reveal still running would draw its text over the choices at its next tick.
-        md_MsgWnd.DrawMsgTimer.Enabled = False
-        md_MsgWnd.MW_Drawing = False
-
-        ReDim SelectStrPoint(SelectStr.GetLength(0) - 1)
-        ReDim SelectStrSize(SelectStr.GetLength(0) - 1)
-
-        ' One choice a row in the unscaled TempMsgWndPic, from the margin corner down, 2 px apart
-        ' like MsgDraw's rows; a choice wider than the window is cut with "...". Normal play
+        ' One choice a row in the unscaled TempMsgWndPic (MsgDraw.LayoutSelectStr). Normal play
         ' starts on the first choice, album play on the first one whose label was reached, or on
         ' none (-1) when no label was.
-        Dim g As Graphics = Graphics.FromImage(New Bitmap(1, 1))
-        Dim y As Integer = GameSetting.MW_Margin
+        md_MsgWnd.LayoutSelectStr(SelectStr, SelectStrPoint, SelectStrSize)
         ChoiceSelectNo = -1
         For i As Integer = 0 To SelectStr.GetLength(0) - 1
-
-            SelectStr(i, 0) = ModificationStr(g, GameSetting.MW_Font, SelectStr(i, 0), TempMsgWndPic.Width - GameSetting.MW_Margin * 2)
-            SelectStrSize(i) = TextRenderer.MeasureText(g, SelectStr(i, 0), GameSetting.MW_Font, New Size(), TextFormatFlags.NoPrefix)
-            SelectStrPoint(i) = New Point(GameSetting.MW_Margin, y)
-            y += SelectStrSize(i).Height + 2
 
             If ChoiceSelectNo = -1 And (Not ExtraPlayFlag OrElse CBool(SelectStr(i, 2))) Then
 
@@ -3550,7 +3490,6 @@ JUML1:
             End If
 
         Next
-        g.Dispose()
 
         SelectBlink = True
         SelectFlag = True

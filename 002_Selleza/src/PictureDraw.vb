@@ -28,19 +28,11 @@ Partial Public Class PictureDraw
                 Decryption(MainForm.DataFolderPath + "\Img", FileName, MainForm.CryptoKey)
 
                 'ビットマップを生成し，描画を行う
-                Dim DrawBmp As Bitmap
                 Dim RestoredFileName As String
                 ' The decrypted copy is read from the temp folder under the same name and deleted
                 ' once drawn.
                 RestoredFileName = MainForm.TempFolderPath + "\" + FileName
-                DrawBmp = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(RestoredFileName)))
-                If TransParentFlag Then
-                    ' Every pixel matching the top-left pixel's colour becomes transparent.
-                    DrawBmp.MakeTransparent(DrawBmp.GetPixel(0, 0))
-                End If
-                ' Stretched to the box size without keeping the aspect ratio.
-                g.DrawImage(DrawBmp, 0, 0, p.Width, p.Height)
-                DrawBmp.Dispose()
+                DrawPictureFile(g, p, RestoredFileName, TransParentFlag)
                 My.Computer.FileSystem.DeleteFile(RestoredFileName)
 
                 Return True

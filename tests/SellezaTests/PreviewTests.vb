@@ -69,6 +69,20 @@ Public Class PreviewTests
     End Sub
 
     <Fact>
+    Public Sub EventPreviewPlaysTheBgmFromItsProjectPath()
+        Dim ps As ProjectSetting = Project()
+        Dim bgm As String = IO.Path.Combine(IO.Path.GetTempPath(), "prev.mp3")
+        IO.File.WriteAllBytes(bgm, {1, 2, 3})
+        ps.EventScript = "<label main>$$【BGM再生】//" & bgm & "$$【クリック待ち】//$$</label main>$$"
+        Dim f As New EventPrevForm("main", ps)
+        f.Show()
+        Dim ms As Object = Member(f, "ms")
+        Assert.True(ms.BGMPlaying)
+        Dialogs.Answer(Sub() f.Close(), DialogResult.OK)
+        Assert.False(ms.BGMPlaying)
+    End Sub
+
+    <Fact>
     Public Sub AlbumPreviewPagesNineThumbnailsAPage()
         Dim ps As ProjectSetting = Project()
         ps.ExtraBgImg = Png("album.png", Color.DarkGreen)
