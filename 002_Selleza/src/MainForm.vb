@@ -5548,7 +5548,9 @@ JUML1:
 
                                 ' Only ExtraBgPic(0) is loaded and the other pages get copies, so
                                 ' all pages share one background. ExtraBgPic comes from
-                                ' ControlSetting, so this reader has to run after it.
+                                ' ControlSetting, so this reader has to run after it; it is created
+                                ' only when ExtraMode is above 0.
+                                If GameSetting.ExtraMode > 0 Then
                                 PictureDraw.LoadPicture(ExtraBgPic(0), tempPara)
                                 'コピーを作成
                                 For i As Integer = 1 To ExtraBgPic.Length - 1
@@ -5556,6 +5558,7 @@ JUML1:
                                     Call ImageCopy(ExtraBgPic(0), ExtraBgPic(i))
 
                                 Next
+                                End If
 
                             Case "blind_img"
 

@@ -2,12 +2,17 @@ Imports System.IO
 
 Public Class BuildTests
 
+    Private ReadOnly editor As Selleza_dt.MainForm = Selleza_dt.My.MyProject.Forms.MainForm
+
+    Public Sub New()
+        editor.Show()
+    End Sub
+
     ''' <summary>
     ''' A project built by the editor is read back by the player's own Load and readers.
     ''' </summary>
     <Fact>
     Public Sub PlayerReadsTheBuiltGame()
-        Dim editor As Selleza_dt.MainForm = Selleza_dt.My.MyProject.Forms.MainForm
         Dim src As String = Path.Combine(Path.GetTempPath(), "BuildTestsSrc")
         Dim game As String = Path.Combine(Path.GetTempPath(), "BuildTestsGame")
         Dim data As String = Path.Combine(Application.StartupPath, "Data")
@@ -17,7 +22,6 @@ Public Class BuildTests
             b.Save(png, Imaging.ImageFormat.Png)
         End Using
         File.WriteAllText(Path.Combine(src, "se.wav"), "se")
-        editor.Show()
         editor.NewProject()
         With editor.ps
             .GameTittle = "Built"
@@ -59,7 +63,6 @@ Public Class BuildTests
     ''' </summary>
     <Fact>
     Public Sub MissingFileStopsTheBuild()
-        Dim editor As Selleza_dt.MainForm = Selleza_dt.My.MyProject.Forms.MainForm
         editor.NewProject()
         editor.ps.TittleImg = Path.Combine(Path.GetTempPath(), "no-such.png")
         Dim result As Boolean = True
