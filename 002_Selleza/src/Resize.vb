@@ -92,7 +92,6 @@ Public Class Resize
             Call SetPictureBoxProperty(.Ro_ExtraBtnPic, .ExtraPic.Width, .ExtraPic.Height, .ExtraPic.Left, .ExtraPic.Top)
 
             .MenuStrip.Left = .TittlePic.Left
-            .MenuStrip.Height = .TittlePic.Height
 
             ' Placed after the buttons are resized, so the draw calls see the new sizes.
             If .MeStartingFlag And .ShownForm = False Then
