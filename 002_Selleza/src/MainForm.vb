@@ -1176,6 +1176,9 @@ Public Class MainForm
         'Shiftキー押下状態
         Dim ShiftPressed As Boolean = False
 
+        'キーはフォームで処理する（KeyPreview：フォーカスのあるリンクラベルには渡さない）
+        e.Handled = True
+
         'キー押下状態を示すフラグが降りている場合
         If Not PressKey Then
 
