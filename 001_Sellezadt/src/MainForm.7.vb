@@ -75,7 +75,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub LabelUpBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelUpBtn.Click, LabelDownBtn.Click
+    Private Sub LabelMoveBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelUpBtn.Click, LabelDownBtn.Click
         'i番目とi+1番目のラベルをスクリプトごと入れ替える（メインラベルは先頭のまま）
         Dim i As Integer = LabelList.SelectedIndex
         If sender Is LabelUpBtn Then i -= 1
@@ -122,7 +122,7 @@ Partial Public Class MainForm
     ''' </summary>
     Private Function ScriptDispStr(ByVal Script As String) As String
         Dim i As Integer = Script.IndexOf("//") + 2
-        Dim Phoneme As String = Script.Remove(i)
+        Dim Phoneme As String = Script.Substring(0, i)
         Dim Arg As String = Script.Substring(i)
         Dim PosName() As String = {"中央", "左", "右"}
         Select Case Phoneme
@@ -203,7 +203,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub ScriptUpBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScriptUpBtn.Click, ScriptDownBtn.Click
+    Private Sub ScriptMoveBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScriptUpBtn.Click, ScriptDownBtn.Click
         'i番目とj番目の行を入れ替える
         Dim i As Integer = ScriptList.SelectedIndex
         Dim j As Integer = If(sender Is ScriptUpBtn, i - 1, i + 1)

@@ -51,16 +51,16 @@ Public Class EditorScriptTests
     <Fact>
     Public Sub LabelsMoveWithTheirLinesAndTheMainStaysFirst()
         Start(M & "<label b>$$【クリック待ち】//$$</label b>$$<label c>$$</label c>$$", 2)
-        Click("LabelUpBtn_Click", F.LabelUpBtn)
+        Click("LabelMoveBtn_Click", F.LabelUpBtn)
         Assert.Equal(M & "<label c>$$</label c>$$<label b>$$【クリック待ち】//$$</label b>$$", F.ps.EventScript)
         Assert.Equal("c", F.LabelList.SelectedItem)
         Dim before As String = F.ps.EventScript
-        Click("LabelUpBtn_Click", F.LabelUpBtn)
+        Click("LabelMoveBtn_Click", F.LabelUpBtn)
         F.LabelList.SelectedIndex = 0
-        Click("LabelDownBtn_Click", F.LabelDownBtn)
+        Click("LabelMoveBtn_Click", F.LabelDownBtn)
         Assert.Equal(before, F.ps.EventScript)
         F.LabelList.SelectedIndex = 1
-        Click("LabelDownBtn_Click", F.LabelDownBtn)
+        Click("LabelMoveBtn_Click", F.LabelDownBtn)
         Assert.Equal(M & "<label b>$$【クリック待ち】//$$</label b>$$<label c>$$</label c>$$", F.ps.EventScript)
     End Sub
 
@@ -75,10 +75,10 @@ Public Class EditorScriptTests
         Assert.Equal(M & b, F.ps.EventScript)
         Assert.Equal(1, F.ScriptList.SelectedIndex)
 
-        Click("ScriptUpBtn_Click", F.ScriptUpBtn)
-        Click("ScriptUpBtn_Click", F.ScriptUpBtn)
+        Click("ScriptMoveBtn_Click", F.ScriptUpBtn)
+        Click("ScriptMoveBtn_Click", F.ScriptUpBtn)
         Assert.Equal(M & b.Replace("【テキスト表示】//a<br>b$$【クリック待ち】//", "【クリック待ち】//$$【テキスト表示】//a<br>b"), F.ps.EventScript)
-        Click("ScriptDownBtn_Click", F.ScriptDownBtn)
+        Click("ScriptMoveBtn_Click", F.ScriptDownBtn)
         Assert.Equal(M & b, F.ps.EventScript)
 
         Click("ScriptDelBtn_Click", F.ScriptDelBtn)
