@@ -40,9 +40,9 @@ Public Class TextEditForm
     End Sub
 
     Private Function ReplaceCrLf(ByVal s As String) As String
-        ' CrLf pairs are converted before lone CR and LF are dropped. Dropping them first would
-        ' lose every line break.
-        s = s.Replace(ControlChars.CrLf, "<br>")
+        ' CrLf pairs, and the system's own line end (a lone LF under Mono), are converted before
+        ' lone CR and LF are dropped. Dropping them first would lose every line break.
+        s = s.Replace(ControlChars.CrLf, "<br>").Replace(Environment.NewLine, "<br>")
         s = s.Replace(ControlChars.Cr, "")
         s = s.Replace(ControlChars.Lf, "")
         Return s

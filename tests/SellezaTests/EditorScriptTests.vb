@@ -89,4 +89,13 @@ Public Class EditorScriptTests
         Assert.Equal(M & "<label b>$$</label b>$$", F.ps.EventScript)
     End Sub
 
+    <Fact>
+    Public Sub TextLineBreaksTypedHereBecomeBr()
+        Dim tef As New TextEditForm With {.WordText = ""}
+        tef.Show()
+        tef.WordTxt.Text = "a" & Environment.NewLine & "b"
+        tef.OkBtn.PerformClick()
+        Assert.Equal("a<br>b", tef.WordText)
+    End Sub
+
 End Class
