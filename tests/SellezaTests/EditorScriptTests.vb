@@ -16,6 +16,7 @@ Public Class EditorScriptTests
     End Sub
 
     Private Sub Start(ByVal script As String, ByVal label As Integer)
+        F.NewProject()
         F.ps.EventScript = script
         Run("SetEventCtrl")
         F.LabelList.SelectedIndex = label
