@@ -63,7 +63,6 @@ Public Class EventPrevForm
     '　フォーム初期化処理
     '==================================================================
     Private Sub EventPrevForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim MsgWndFontSize As Integer
         Dim ListCount As Integer
         Dim TempScript As String, ModifyFlag As Boolean
         Dim StrLength As Integer
@@ -113,23 +112,8 @@ Public Class EventPrevForm
         Me.MsgWndPic.Size = New Size(MF.MsgWndPic.Width, MF.MsgWndPic.Height)
         Me.MsgWndPic.BackColor = MF.MsgWndPic.BackColor
 
-        'ステージサイズ（解像度）でフォントの大きさを決める
-        If ps.Resol_Height = 480 Then
-            MsgWndFontSize = 10
-            md_MsgWnd.MW_Margin = 12
-        ElseIf ps.Resol_Height = 600 Then
-            MsgWndFontSize = 13
-            md_MsgWnd.MW_Margin = 15
-        Else
-            MsgWndFontSize = 16
-            md_MsgWnd.MW_Margin = 19
-        End If
-
-        'フォント・色関係の設定
-        md_MsgWnd.fnt = New Font("MS UI Gothic", MsgWndFontSize, ps.MW_FontStyle)
-        md_MsgWnd.FontColor = Color.FromArgb(ps.MW_FontColor_A, ps.MW_FontColor_R, ps.MW_FontColor_G, ps.MW_FontColor_B)
-        md_MsgWnd.ShadowOpt = ps.MW_ShadowOpt
-        md_MsgWnd.ShadowColor = Color.FromArgb(ps.MW_ShadowColor_A, ps.MW_ShadowColor_R, ps.MW_ShadowColor_G, ps.MW_ShadowColor_B)
+        'ステージサイズ（解像度）でフォントの大きさを決める、フォント・色関係の設定
+        MainForm.SetMsgDrawStyle(md_MsgWnd, ps)
         MW_RectColor = Color.FromArgb(ps.MW_RectColor_A, ps.MW_RectColor_R, ps.MW_RectColor_G, ps.MW_RectColor_B)
 
         md_MsgWnd.DrawMsgStr("")

@@ -33,13 +33,13 @@ Public Class TextEditForm
             ' The form stays open so the text can be corrected.
             MessageBox.Show("テキストに使用不可の並び文字【$$】が含まれています", "警告", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else
-            Me._WordText = Me.ReplaceCrLf(Me.WordTxt.Text)
+            Me._WordText = ReplaceCrLf(Me.WordTxt.Text)
             Me._OkBtnClickFlag = True
             Me.Close()
         End If
     End Sub
 
-    Private Function ReplaceCrLf(ByVal s As String) As String
+    Friend Shared Function ReplaceCrLf(ByVal s As String) As String
         ' CrLf pairs are converted before lone CR and LF are dropped. Dropping them first would
         ' lose every line break.
         s = s.Replace(ControlChars.CrLf, "<br>")
