@@ -40,9 +40,10 @@ Public Class TextEditForm
     End Sub
 
     Friend Shared Function ReplaceCrLf(ByVal s As String) As String
-        ' CrLf pairs are converted before lone CR and LF are dropped. Dropping them first would
+        ' Line breaks (Environment.NewLine: CrLf on Windows, Lf under Mono, whose TextBox ends typed
+        ' lines with Lf) are converted before lone CR and LF are dropped. Dropping them first would
         ' lose every line break.
-        s = s.Replace(ControlChars.CrLf, "<br>")
+        s = s.Replace(Environment.NewLine, "<br>")
         s = s.Replace(ControlChars.Cr, "")
         s = s.Replace(ControlChars.Lf, "")
         Return s
