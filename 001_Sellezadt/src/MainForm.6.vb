@@ -87,27 +87,18 @@ Partial Public Class MainForm
         MW_ColorSet(Color.Transparent, ps.MW_BgColor_A, ps.MW_BgColor_R, ps.MW_BgColor_G, ps.MW_BgColor_B)
     End Sub
 
-    Private Sub MW_BgColorOptCheck_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MW_BgColorOptCheck.CheckedChanged
+    '半透明・文字スタイル（0:標準 = FontStyle.Regular, 1:太字 = FontStyle.Bold）・影文字・フェイス画像非表示
+    Private Sub MW_Option_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MW_BgColorOptCheck.CheckedChanged, MW_FontStyleCmb.SelectedIndexChanged, MW_ShadowOptCheck.CheckedChanged, FacePic_UnEnabledCheck.CheckedChanged
         If MeStartingFlag Then Exit Sub
         ps.MW_BgColorOpt = MW_BgColorOptCheck.Checked
+        ps.MW_FontStyle = MW_FontStyleCmb.SelectedIndex
+        ps.MW_ShadowOpt = MW_ShadowOptCheck.Checked
+        ps.FacePic_UnEnabled = FacePic_UnEnabledCheck.Checked
         DrawMsgWndPrev()
     End Sub
 
     Private Sub MW_FontColorSetBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MW_FontColorSetBtn.Click
         MW_ColorSet(ColorSetDialog(MW_FontColorLabel.BackColor), ps.MW_FontColor_A, ps.MW_FontColor_R, ps.MW_FontColor_G, ps.MW_FontColor_B)
-    End Sub
-
-    '0:標準 = FontStyle.Regular, 1:太字 = FontStyle.Bold
-    Private Sub MW_FontStyleCmb_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MW_FontStyleCmb.SelectedIndexChanged
-        If MeStartingFlag Then Exit Sub
-        ps.MW_FontStyle = MW_FontStyleCmb.SelectedIndex
-        DrawMsgWndPrev()
-    End Sub
-
-    Private Sub MW_ShadowOptCheck_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MW_ShadowOptCheck.CheckedChanged
-        If MeStartingFlag Then Exit Sub
-        ps.MW_ShadowOpt = MW_ShadowOptCheck.Checked
-        DrawMsgWndPrev()
     End Sub
 
     Private Sub MW_ShadowColorSetBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MW_ShadowColorSetBtn.Click
@@ -116,12 +107,6 @@ Partial Public Class MainForm
 
     Private Sub MW_RectColorSetBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MW_RectColorSetBtn.Click
         MW_ColorSet(ColorSetDialog(MW_RectColorLabel.BackColor), ps.MW_RectColor_A, ps.MW_RectColor_R, ps.MW_RectColor_G, ps.MW_RectColor_B)
-    End Sub
-
-    Private Sub FacePic_UnEnabledCheck_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FacePic_UnEnabledCheck.CheckedChanged
-        If MeStartingFlag Then Exit Sub
-        ps.FacePic_UnEnabled = FacePic_UnEnabledCheck.Checked
-        DrawMsgWndPrev()
     End Sub
 
     Private Sub StandImgSizeTxt_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StandImgWidthTxt.ValueChanged, StandImgHeightTxt.ValueChanged
