@@ -86,7 +86,9 @@ Partial Public Class MainForm
         sw.WriteLine("</tittle>")
         sw.WriteLine("<common_setting>")
         sw.WriteLine("face_pic_enabled;" & (Not ps.FacePic_UnEnabled))
-        sw.WriteLine("msgwnd_bgcolor;" & ArgbStr(ps.MW_BgColor_A, ps.MW_BgColor_R, ps.MW_BgColor_G, ps.MW_BgColor_B))
+        With MW_BgColor()
+            sw.WriteLine("msgwnd_bgcolor;" & ArgbStr(.A, .R, .G, .B))
+        End With
         sw.WriteLine("msgwnd_fontcolor;" & ArgbStr(ps.MW_FontColor_A, ps.MW_FontColor_R, ps.MW_FontColor_G, ps.MW_FontColor_B))
         sw.WriteLine("msgwnd_fontstyle;" & CInt(ps.MW_FontStyle))
         sw.WriteLine("msgwnd_shadow_opt;" & ps.MW_ShadowOpt)

@@ -44,6 +44,13 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
+    ''' メッセージウィンドウの背景色（半透明で表示する時はアルファ値を半分にする）：プレビューとビルドで共用
+    ''' </summary>
+    Friend Function MW_BgColor() As Color
+        Return Color.FromArgb(If(ps.MW_BgColorOpt, ps.MW_BgColor_A \ 2, ps.MW_BgColor_A), ps.MW_BgColor_R, ps.MW_BgColor_G, ps.MW_BgColor_B)
+    End Function
+
+    ''' <summary>
     ''' 色ラベルとメッセージウィンドウのプレビューをpsの設定で描き直す
     ''' </summary>
     Private Sub DrawMsgWndPrev()
@@ -54,8 +61,7 @@ Partial Public Class MainForm
         MW_ShadowColorField.Enabled = ps.MW_ShadowOpt
         FacePic.Visible = Not ps.FacePic_UnEnabled
 
-        '半透明で表示する時はアルファ値を半分にする
-        MsgWndPic.BackColor = Color.FromArgb(If(ps.MW_BgColorOpt, ps.MW_BgColor_A \ 2, ps.MW_BgColor_A), ps.MW_BgColor_R, ps.MW_BgColor_G, ps.MW_BgColor_B)
+        MsgWndPic.BackColor = MW_BgColor()
         If md_MsgWnd Is Nothing Then
             md_MsgWnd = New MsgDraw(MsgWndPic, MW_FramePic)
         End If

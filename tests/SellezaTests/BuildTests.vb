@@ -47,6 +47,7 @@ Public Class BuildTests
             Assert.True(Selleza.GameSetting.TrialMode)
             Assert.Equal({"A<br>B", "C"}, Selleza.GameSetting.StaffrollMsg)
             Assert.Equal("se.wav", Selleza.GameSetting.ClickSE)
+            Assert.Equal(127, player.MsgWndPic.BackColor.A) ' 半透明で表示する（MW_BgColorOpt）
             Assert.Equal({"<label メイン>", "set_img;a.png", "set_txt;一<br>二", "wait;", "set_stand_img;a.png,true,1",
                           "select;<""行く"":b>,<""戻る"":メイン>", "exit;", "</label メイン>", "<label b>", "del_stand_img;1", "exit;", "</label b>"},
                          player.ExeEventScript.Items.Cast(Of String)())
