@@ -7,7 +7,8 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub SetExtraCtrl()
         ThumbnailPic = New PictureBox() {ThumbnailPic1, ThumbnailPic2, ThumbnailPic3, ThumbnailPic4, ThumbnailPic5, ThumbnailPic6, ThumbnailPic7, ThumbnailPic8, ThumbnailPic9}
-        'ラベルを背景の上に置く
+        'サムネイルとラベルを背景の上に置く
+        ExtraBgPic.Controls.AddRange(ThumbnailPic)
         ExtraBgPic.Controls.AddRange(New Control() {SelectPageLabel, PrevPageLinkLabel, NextPageLinkLabel})
 
         Thumbnail_MonoEffectCheck.Checked = ps.Thumbnail_MonoEffect
