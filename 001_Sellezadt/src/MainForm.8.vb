@@ -12,8 +12,6 @@ Partial Public Class MainForm
         ExtraBgPic.Controls.AddRange(New Control() {SelectPageLabel, PrevPageLinkLabel, NextPageLinkLabel})
 
         Thumbnail_MonoEffectCheck.Checked = ps.Thumbnail_MonoEffect
-        ExtraBgImgTxt.Text = ThumbnailSetForm.GetFileName(ps.ExtraBgImg, True)
-        BlindImgTxt.Text = ThumbnailSetForm.GetFileName(ps.BlindImg, True)
         ExtraBGMTxt.Text = ThumbnailSetForm.GetFileName(ps.ExtraBGM, True)
         ExtraSETxt.Text = ThumbnailSetForm.GetFileName(ps.ExtraSE, True)
 
@@ -55,6 +53,8 @@ Partial Public Class MainForm
     ''' おまけ画面の1ページ目を描く（最初のサムネイルが選択状態、サムネイルの無い枠は目隠しイメージ）
     ''' </summary>
     Private Sub DrawExtraPrev()
+        ExtraBgImgTxt.Text = ThumbnailSetForm.GetFileName(ps.ExtraBgImg, True)
+        BlindImgTxt.Text = ThumbnailSetForm.GetFileName(ps.BlindImg, True)
         ExtraBgColorLabel.BackColor = Color.FromArgb(ps.ExtraBgColor_A, ps.ExtraBgColor_R, ps.ExtraBgColor_G, ps.ExtraBgColor_B)
         LinkColorLabel.BackColor = Color.FromArgb(ps.LinkColor_A, ps.LinkColor_R, ps.LinkColor_G, ps.LinkColor_B)
         SelectPageColorLabel.BackColor = Color.FromArgb(ps.SelectPageColor_A, ps.SelectPageColor_R, ps.SelectPageColor_G, ps.SelectPageColor_B)
@@ -91,7 +91,6 @@ Partial Public Class MainForm
 
     Private Sub ExtraBgImgSetBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExtraBgImgSetBtn.Click
         ps.ExtraBgImg = ImgSetDialog(0, ps.ExtraBgImg)
-        ExtraBgImgTxt.Text = ThumbnailSetForm.GetFileName(ps.ExtraBgImg, True)
         DrawExtraPrev()
     End Sub
 
@@ -108,7 +107,6 @@ Partial Public Class MainForm
 
     Private Sub BlindImgSetBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BlindImgSetBtn.Click
         ps.BlindImg = ImgSetDialog(0, ps.BlindImg)
-        BlindImgTxt.Text = ThumbnailSetForm.GetFileName(ps.BlindImg, True)
         DrawExtraPrev()
     End Sub
 
