@@ -17,7 +17,7 @@ Partial Public Class MainForm
 
         'サムネイル設定（<イメージ :ラベル名,行番号>,<…>）を一覧に戻す
         ThumbnailList.Rows.Clear()
-        For Each Item As String In GetThumbnailItems()
+        For Each Item As String In GetThumbnailItems(ps.ThumbnailSetting)
             Dim si As Integer = Item.LastIndexOf(" :"), li As Integer = Item.LastIndexOf(",")
             ThumbnailList.Rows.Add(Item.Remove(si), ThumbnailSetForm.GetFileName(Item.Remove(si), True), Item.Substring(si + 2, li - si - 2), CInt(Item.Substring(li + 1)))
         Next
@@ -26,11 +26,11 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' ps.ThumbnailSettingの各項目（"イメージ :ラベル名,行番号"）を返す
+    ''' サムネイル設定（ps.ThumbnailSetting）の各項目（"イメージ :ラベル名,行番号"）を返す
     ''' </summary>
-    Friend Function GetThumbnailItems() As String()
-        If ps.ThumbnailSetting = "" Then Return New String() {}
-        Return ps.ThumbnailSetting.Substring(1, ps.ThumbnailSetting.Length - 2).Split(New String() {">,<"}, StringSplitOptions.None)
+    Friend Shared Function GetThumbnailItems(ByVal ThumbnailSetting As String) As String()
+        If ThumbnailSetting = "" Then Return New String() {}
+        Return ThumbnailSetting.Substring(1, ThumbnailSetting.Length - 2).Split(New String() {">,<"}, StringSplitOptions.None)
     End Function
 
     ''' <summary>
