@@ -16,7 +16,6 @@ Partial Public Class MainForm
         SetScreenSize()
         T_BtnWidthTxt.Value = ps.TittleBtn_Size.Width
         T_BtnHeightTxt.Value = ps.TittleBtn_Size.Height
-        SetBtnPosMaximum()
         StartBtnLeftTxt.Value = ps.StartBtn_Point.X
         StartBtnTopTxt.Value = ps.StartBtn_Point.Y
         ExitBtnLeftTxt.Value = ps.ExitBtn_Point.X
@@ -66,22 +65,23 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' 縦横比・画面サイズから解像度、サイズ選択の表示、プレビューの倍率（高さ480を1とする）を設定する
+    ''' 縦横比・画面サイズから解像度、サイズ選択の表示、プレビューの倍率（高さ480を1とする）、入力欄の上限を設定する
     ''' </summary>
     Private Sub SetScreenSize()
         Dim Ratio As Double = If(ps.ScreenRatio = 1, 4 / 3, 1)
         Dim SizeBtn() As RadioButton = {ScreenSize1, ScreenSize2, ScreenSize3}
-        Dim Height() As Integer = {480, 600, 768}
+        Dim ScrHeight() As Integer = {480, 600, 768}
         For i As Integer = 0 To 2
-            SizeBtn(i).Text = CInt(Height(i) * Ratio) & "×" & Height(i)
+            SizeBtn(i).Text = CInt(ScrHeight(i) * Ratio) & "×" & ScrHeight(i)
         Next
-        ps.Resol_Height = Height(ps.ScreenSize)
+        ps.Resol_Height = ScrHeight(ps.ScreenSize)
         ps.Resol_Width = CInt(ps.Resol_Height * Ratio)
         ScreenScale = ps.Resol_Height / 480
         ScrSizeSettingFlag = True
         T_ImagePanel.Size = New Size(CInt(ps.Resol_Width / ScreenScale), 480)
         T_BtnWidthTxt.Maximum = ps.Resol_Width
         T_BtnHeightTxt.Maximum = ps.Resol_Height
+        SetBtnPosMaximum()
     End Sub
 
     ''' <summary>
@@ -229,7 +229,6 @@ Partial Public Class MainForm
         ps.ScreenRatio = If(ScreenRatio2.Checked, 1, 0)
         ps.ScreenSize = If(ScreenSize3.Checked, 2, If(ScreenSize2.Checked, 1, 0))
         SetScreenSize()
-        SetBtnPosMaximum()
         DrawTittlePrev()
     End Sub
 
