@@ -6,16 +6,10 @@ Imports Selleza_dt
 ''' </summary>
 Public Class EditorTitleTabTests
 
-    ''' <summary>The default MainForm with a 640x480 project shown in the title tab.</summary>
+    ''' <summary>The default MainForm with a new project (640x480) shown in the title tab.</summary>
     Private Shared Function Editor() As MainForm
         Dim f As MainForm = Selleza_dt.My.MyProject.Forms.MainForm
-        f.ps = New ProjectSetting With {.ScreenRatio = 1, .TittleBtn_Size = New Size(160, 40), .StartBtn_Point = New Point(240, 300),
-            .ExitBtn_Point = New Point(240, 400), .ExtraBtn_Point = New Point(240, 350), .TittleImg = "Nothing", .StartBtnImg = "Nothing",
-            .ExitBtnImg = "Nothing", .ExtraBtnImg = "Nothing", .IconImg = "Nothing"}
-        Dim flag As FieldInfo = GetType(MainForm).GetField("MeStartingFlag", BindingFlags.NonPublic Or BindingFlags.Instance)
-        flag.SetValue(f, True)
-        GetType(MainForm).GetMethod("SetTittleCtrl", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, Nothing)
-        flag.SetValue(f, False)
+        f.NewProject()
         Return f
     End Function
 
