@@ -136,4 +136,37 @@ Partial Public Class PictureDraw
 
     End Sub
 
+    ''' <summary>
+    ''' 図形ハメコミ処理
+    ''' </summary>
+    ''' <param name="p"></param>
+    ''' <param name="Img"></param>
+    ''' <param name="TempImg"></param>
+    ''' <remarks></remarks>
+    Public Shared Sub CompoundPic(ByVal p As PictureBox, ByVal Img As Image, ByVal TempImg As Image)
+
+        p.Refresh()
+
+        'ビットマップイメージ定義/PictureBoxオブジェクトに登録
+        p.Image = New Bitmap(p.Width, p.Height)
+
+        '合成用オブジェクトグラフィック作成
+        Dim tg As Graphics
+        tg = Graphics.FromImage(p.Image)
+
+        ' The source rectangle is p's own position in its parent, so p takes the scratch pixels
+        ' from under itself unscaled, then gets the button image stretched on top.
+        Dim rect As New System.Drawing.Rectangle(p.Left, p.Top, p.Width, p.Height)
+
+        '背景の該当部分を描画
+        tg.DrawImage(TempImg, 0, 0, rect, GraphicsUnit.Pixel)
+
+        'ビットマップデータ合成
+        tg.DrawImage(Img, 0, 0, p.Width, p.Height)
+
+        'リソース解放
+        tg.Dispose()
+
+    End Sub
+
 End Class
