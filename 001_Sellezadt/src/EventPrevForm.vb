@@ -649,47 +649,6 @@ Public Class EventPrevForm
 
     End Sub
 
-    '==================================================================
-    '　文字列の補正
-    '  文字列の幅を計算する
-    '  指定の幅に直し、さらに ... を追加する
-    ' 　指定の幅と補正し、 ... を追加した文字列を返すため、
-    '  その後「 MsgDraw.DrawMsgChar」で１文字一気に描画する
-    '==================================================================
-    Private Function ModificationStr(ByVal g As Graphics, ByVal fnt As Font, ByVal s As String, ByVal DrawSize_Width As Integer) As String
-
-        Dim i As Integer, j As Size
-
-        'This function calculates the width of the drawing string.
-        'When the width of the string is larger than the frame,
-        'it modifies the string by (Considering pretension to word wrap)
-
-        j = TextRenderer.MeasureText(g, s, fnt, New Size(), TextFormatFlags.NoPrefix)
-        i = s.Length() - 1
-
-        Dim DotFlag As Boolean = False
-
-        ' Drops the last character until the text fits, then drops one more and appends "...". For
-        ' example, if "abcdef" first fits as "abcd", the result is "abc...". A text that never
-        ' fits ends as "...".
-        Do While j.Width > DrawSize_Width
-            DotFlag = True
-            If i <= 0 Then
-                Exit Do
-            End If
-            s = s.Remove(i)
-            j = TextRenderer.MeasureText(g, s, fnt, New Size(), TextFormatFlags.NoPrefix)
-            i = s.Length() - 1
-        Loop
-
-        If DotFlag Then
-            s = s.Remove(i) & "..."
-        End If
-
-        Return s
-
-    End Function
-
     ''' <summary>
     ''' Draws only the shadow. The caller draws the main text afterwards, offset by 1 pixel, so the
     ''' text sits above it.
@@ -758,6 +717,14 @@ Public Class EventPrevForm
 
             End If
         End If
+    End Sub
+
+    ''' <summary>
+    ''' 選択肢をメッセージウィンドウに描画する（並べ方は MsgDraw.LayoutSelectStr）
+    ''' </summary>
+    Private Sub DrawSelectStr()
+        md_MsgWnd.LayoutSelectStr(SelectStr, SelectStrPoint, SelectStrSize)
+        DrawSelectStrRect()
     End Sub
 
     Private Sub DrawSelectStrRect()
