@@ -189,10 +189,10 @@ Partial Public Class MainForm
     ''' サムネイル設定（&lt;画像 :ラベル,行&gt;,...）の画像をデータに加え、ファイル名に置き換える
     ''' </summary>
     Private Function BuildThumbnailSetting(ByVal DataPath As String) As String
-        If ps.ThumbnailSetting = "" Then
+        Dim Items() As String = GetThumbnailItems(ps.ThumbnailSetting)
+        If Items.Length = 0 Then
             Return ""
         End If
-        Dim Items() As String = ps.ThumbnailSetting.Substring(1, ps.ThumbnailSetting.Length - 2).Split(New String() {">,<"}, StringSplitOptions.None)
         For i As Integer = 0 To Items.Length - 1
             Dim si As Integer = Items(i).LastIndexOf(" :")
             Items(i) = AddDataFile(Items(i).Remove(si), DataPath, "Img") & Items(i).Substring(si)

@@ -5378,6 +5378,7 @@ JUML1:
 
         Dim FindFlag As Boolean = False
         Dim tempPoint As Integer
+        Dim CountStr As String = Value
 
         Select Case Value
 
@@ -5388,12 +5389,12 @@ JUML1:
 
                 Do While Not FindFlag
 
-                    tempPoint = Value.IndexOf(">,<")
+                    tempPoint = CountStr.IndexOf(">,<")
 
                     If tempPoint > -1 Then
 
                         ThumbnailCount += 1
-                        Value = Value.Substring(tempPoint + 3)
+                        CountStr = CountStr.Substring(tempPoint + 3)
 
                     Else
 

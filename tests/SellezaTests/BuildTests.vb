@@ -30,6 +30,7 @@ Public Class BuildTests
             .ClickSE = Path.Combine(src, "se.wav")
             .StartBtn_Point = New Point(10, 20)
             .StaffrollMsg = "A<br>B<p>C"
+            .ThumbnailSetting = "<" & png & " :メイン,1>,<" & png & ",true :b,2>"
             .EventScript = "<label メイン>$$【グラフィック表示】//" & png & "$$【テキスト表示】//一<br>二$$【クリック待ち】//$$" &
                 "【立ち絵表示】//" & png & ",true,1$$【選択肢表示】//<""行く"":b>,<""戻る"":メイン>$$</label メイン>$$<label b>$$【立ち絵削除】//1$$</label b>$$"
         End With
@@ -47,6 +48,8 @@ Public Class BuildTests
             Assert.True(Selleza.GameSetting.TrialMode)
             Assert.Equal({"A<br>B", "C"}, Selleza.GameSetting.StaffrollMsg)
             Assert.Equal("se.wav", Selleza.GameSetting.ClickSE)
+            Assert.Equal({"a.png", "a.png,true"}, Selleza.GameSetting.ThumbnailImg)
+            Assert.Equal({"メイン,1", "b,2"}, Selleza.GameSetting.ThumbnailSetting)
             Assert.Equal({"<label メイン>", "set_img;a.png", "set_txt;一<br>二", "wait;", "set_stand_img;a.png,true,1",
                           "select;<""行く"":b>,<""戻る"":メイン>", "exit;", "</label メイン>", "<label b>", "del_stand_img;1", "exit;", "</label b>"},
                          player.ExeEventScript.Items.Cast(Of String)())
