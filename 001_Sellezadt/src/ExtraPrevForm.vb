@@ -21,7 +21,7 @@ Public Class ExtraPrevForm
     ''' </summary>
     Private Sub ExtraPrevForm_Load(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim ThumbnailCount As Integer = GetItemCount(ps.ThumbnailSetting)
-        Dim Items As String = ps.ThumbnailSetting, Item As String, ItemIndex As Integer
+        Dim Items() As String = MainForm.GetThumbnailItems(ps.ThumbnailSetting)
 
         Me.Size = New Size(ps.Resol_Width + 6, ps.Resol_Height + 27)
 
@@ -46,18 +46,8 @@ Public Class ExtraPrevForm
             ImageCopy(TempExtraBgPic, ExtraBgPic(i))
         Next
 
-        ' ThumbnailSetting は "<画像パス :ラベル名,行番号>" を ">,<" でつないだもの
         ReDim ThumbnailPic(ThumbnailCount - 1), Ro_ThumbnailPic(ThumbnailCount - 1), ThumbnailAddPageIndex(ThumbnailCount - 1)
-        If ThumbnailCount > 0 Then Items = Items.Substring(1, Items.Length - 2)
         For i As Integer = 0 To ThumbnailCount - 1
-            ItemIndex = Items.IndexOf(">,<")
-            If ItemIndex > -1 Then
-                Item = Items.Remove(ItemIndex)
-                Items = Items.Substring(ItemIndex + 3)
-            Else
-                Item = Items
-            End If
-
             With MainForm.ThumbnailPic(i Mod 9)
                 MakeThumbnailPic(ThumbnailPic(i), "ThumbnailPic_", .Location, .Size, True, i)
                 MakeThumbnailPic(Ro_ThumbnailPic(i), "Ro_ThumbnailPic_", .Location, .Size, False, i)
@@ -67,7 +57,7 @@ Public Class ExtraPrevForm
             ExtraBgPic(i \ 9).Controls.Add(Ro_ThumbnailPic(i))
             ExtraBgPic(i \ 9).Controls.Add(ThumbnailPic(i))
             AddHandler ThumbnailPic(i).MouseHover, AddressOf ThumbnailPic_MouseHover
-            DrawThumbnailPic(Item.Remove(Item.LastIndexOf(" :")), i)
+            DrawThumbnailPic(Items(i).Remove(Items(i).LastIndexOf(" :")), i)
         Next
 
         ExtraBgPic(0).Visible = True
