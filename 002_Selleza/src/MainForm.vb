@@ -2112,39 +2112,6 @@ Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' 図形ハメコミ処理
-    ''' </summary>
-    ''' <param name="p"></param>
-    ''' <param name="Img"></param>
-    ''' <param name="TempImg"></param>
-    ''' <remarks></remarks>
-    Public Sub CompoundPic(ByVal p As PictureBox, ByVal Img As Image, ByVal TempImg As Image)
-
-        p.Refresh()
-
-        'ビットマップイメージ定義/PictureBoxオブジェクトに登録
-        p.Image = New Bitmap(p.Width, p.Height)
-
-        '合成用オブジェクトグラフィック作成
-        Dim tg As Graphics
-        tg = Graphics.FromImage(p.Image)
-
-        ' The source rectangle is p's own position in its parent, so p takes the scratch pixels
-        ' from under itself unscaled, then gets the button image stretched on top.
-        Dim rect As New System.Drawing.Rectangle(p.Left, p.Top, p.Width, p.Height)
-
-        '背景の該当部分を描画
-        tg.DrawImage(TempImg, 0, 0, rect, GraphicsUnit.Pixel)
-
-        'ビットマップデータ合成
-        tg.DrawImage(Img, 0, 0, p.Width, p.Height)
-
-        'リソース解放
-        tg.Dispose()
-
-    End Sub
-
-    ''' <summary>
     ''' Exitボタンの描画
     ''' </summary>
     ''' <remarks></remarks>
@@ -5411,6 +5378,7 @@ JUML1:
 
         Dim FindFlag As Boolean = False
         Dim tempPoint As Integer
+        Dim CountStr As String = Value
 
         Select Case Value
 
@@ -5421,12 +5389,12 @@ JUML1:
 
                 Do While Not FindFlag
 
-                    tempPoint = Value.IndexOf(">,<")
+                    tempPoint = CountStr.IndexOf(">,<")
 
                     If tempPoint > -1 Then
 
                         ThumbnailCount += 1
-                        Value = Value.Substring(tempPoint + 3)
+                        CountStr = CountStr.Substring(tempPoint + 3)
 
                     Else
 
@@ -5548,7 +5516,9 @@ JUML1:
 
                                 ' Only ExtraBgPic(0) is loaded and the other pages get copies, so
                                 ' all pages share one background. ExtraBgPic comes from
-                                ' ControlSetting, so this reader has to run after it.
+                                ' ControlSetting, so this reader has to run after it; it is created
+                                ' only when ExtraMode is above 0.
+                                If GameSetting.ExtraMode > 0 Then
                                 PictureDraw.LoadPicture(ExtraBgPic(0), tempPara)
                                 'コピーを作成
                                 For i As Integer = 1 To ExtraBgPic.Length - 1
@@ -5556,6 +5526,7 @@ JUML1:
                                     Call ImageCopy(ExtraBgPic(0), ExtraBgPic(i))
 
                                 Next
+                                End If
 
                             Case "blind_img"
 
