@@ -86,7 +86,9 @@ Partial Public Class MainForm
         sw.WriteLine("</tittle>")
         sw.WriteLine("<common_setting>")
         sw.WriteLine("face_pic_enabled;" & (Not ps.FacePic_UnEnabled))
-        sw.WriteLine("msgwnd_bgcolor;" & ArgbStr(ps.MW_BgColor_A, ps.MW_BgColor_R, ps.MW_BgColor_G, ps.MW_BgColor_B))
+        With MW_BgColor()
+            sw.WriteLine("msgwnd_bgcolor;" & ArgbStr(.A, .R, .G, .B))
+        End With
         sw.WriteLine("msgwnd_fontcolor;" & ArgbStr(ps.MW_FontColor_A, ps.MW_FontColor_R, ps.MW_FontColor_G, ps.MW_FontColor_B))
         sw.WriteLine("msgwnd_fontstyle;" & CInt(ps.MW_FontStyle))
         sw.WriteLine("msgwnd_shadow_opt;" & ps.MW_ShadowOpt)
@@ -189,10 +191,10 @@ Partial Public Class MainForm
     ''' サムネイル設定（&lt;画像 :ラベル,行&gt;,...）の画像をデータに加え、ファイル名に置き換える
     ''' </summary>
     Private Function BuildThumbnailSetting(ByVal DataPath As String) As String
-        If ps.ThumbnailSetting = "" Then
+        Dim Items() As String = GetThumbnailItems(ps.ThumbnailSetting)
+        If Items.Length = 0 Then
             Return ""
         End If
-        Dim Items() As String = ps.ThumbnailSetting.Substring(1, ps.ThumbnailSetting.Length - 2).Split(New String() {">,<"}, StringSplitOptions.None)
         For i As Integer = 0 To Items.Length - 1
             Dim si As Integer = Items(i).LastIndexOf(" :")
             Items(i) = AddDataFile(Items(i).Remove(si), DataPath, "Img") & Items(i).Substring(si)
