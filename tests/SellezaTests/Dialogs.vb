@@ -30,4 +30,11 @@ Public Module Dialogs
         Return titles
     End Function
 
+    ''' <summary>
+    ''' Calls a non-public instance method of target, as the form's own events would.
+    ''' </summary>
+    Public Function CallPrivate(ByVal target As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
+        Return target.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, args)
+    End Function
+
 End Module

@@ -5,7 +5,7 @@ Public Class EditorAlbumTests
     Private ReadOnly f As MainForm = Selleza_dt.My.MyProject.Forms.MainForm
 
     Private Sub Run(ByVal name As String, ByVal ParamArray args() As Object)
-        GetType(MainForm).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, args)
+        CallPrivate(f, name, args)
     End Sub
 
     Private Sub Open(ByVal ThumbnailSetting As String)

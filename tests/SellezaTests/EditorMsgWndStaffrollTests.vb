@@ -5,7 +5,7 @@ Public Class EditorMsgWndStaffrollTests
     Private ReadOnly f As Selleza_dt.MainForm = Selleza_dt.My.MyProject.Forms.MainForm
 
     Private Sub Click(ByVal handler As String)
-        GetType(Selleza_dt.MainForm).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
+        CallPrivate(f, handler, f, EventArgs.Empty)
     End Sub
 
     Private Sub SaveAndReopen()

@@ -8,7 +8,7 @@ Public Class EditorScriptTests
     Private ReadOnly F As MainForm = Selleza_dt.My.MyProject.Forms.MainForm
 
     Private Sub Run(ByVal name As String, ByVal ParamArray args() As Object)
-        GetType(MainForm).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F, args)
+        CallPrivate(F, name, args)
     End Sub
 
     Private Sub Click(ByVal name As String, ByVal sender As Object)

@@ -150,7 +150,7 @@ Public Class PlayerJobTests
     End Sub
 
     Private Sub Call_(ByVal name As String, ByVal ParamArray args() As Object)
-        GetType(Selleza.MainForm).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(player, args)
+        CallPrivate(player, name, args)
     End Sub
 
     Private Function Field(ByVal name As String) As Object
