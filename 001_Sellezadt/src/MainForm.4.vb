@@ -61,6 +61,13 @@ Partial Public Class MainForm
         Return c
     End Function
 
+    ''' <summary>
+    ''' 色をpsの色（A,R,G,B）に格納する
+    ''' </summary>
+    Private Shared Sub StoreColor(ByVal c As Color, ByRef A As Byte, ByRef R As Byte, ByRef G As Byte, ByRef B As Byte)
+        A = c.A : R = c.R : G = c.G : B = c.B
+    End Sub
+
     '------------------------------------------------------------------------------
     '関数名：MainForm_Load
     '概要  ：起動時の初期化（暗号化キー、アプリケーション設定、新規プロジェクト）

@@ -73,7 +73,7 @@ Partial Public Class MainForm
     ''' 色をpsの色（A,R,G,B）に格納してプレビューを描き直す
     ''' </summary>
     Private Sub MW_ColorSet(ByVal c As Color, ByRef A As Byte, ByRef R As Byte, ByRef G As Byte, ByRef B As Byte)
-        A = c.A : R = c.R : G = c.G : B = c.B
+        StoreColor(c, A, R, G, B)
         DrawMsgWndPrev()
     End Sub
 

@@ -95,8 +95,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub ExtraBgColorSetBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExtraBgColorSetBtn.Click
-        Dim c As Color = ColorSetDialog(ExtraBgColorLabel.BackColor)
-        ps.ExtraBgColor_A = c.A : ps.ExtraBgColor_R = c.R : ps.ExtraBgColor_G = c.G : ps.ExtraBgColor_B = c.B
+        StoreColor(ColorSetDialog(ExtraBgColorLabel.BackColor), ps.ExtraBgColor_A, ps.ExtraBgColor_R, ps.ExtraBgColor_G, ps.ExtraBgColor_B)
         DrawExtraPrev()
     End Sub
 
@@ -111,14 +110,12 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub LinkColorSetBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LinkColorSetBtn.Click
-        Dim c As Color = ColorSetDialog(LinkColorLabel.BackColor)
-        ps.LinkColor_A = c.A : ps.LinkColor_R = c.R : ps.LinkColor_G = c.G : ps.LinkColor_B = c.B
+        StoreColor(ColorSetDialog(LinkColorLabel.BackColor), ps.LinkColor_A, ps.LinkColor_R, ps.LinkColor_G, ps.LinkColor_B)
         DrawExtraPrev()
     End Sub
 
     Private Sub SelectPageColorSetBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectPageColorSetBtn.Click
-        Dim c As Color = ColorSetDialog(SelectPageColorLabel.BackColor)
-        ps.SelectPageColor_A = c.A : ps.SelectPageColor_R = c.R : ps.SelectPageColor_G = c.G : ps.SelectPageColor_B = c.B
+        StoreColor(ColorSetDialog(SelectPageColorLabel.BackColor), ps.SelectPageColor_A, ps.SelectPageColor_R, ps.SelectPageColor_G, ps.SelectPageColor_B)
         DrawExtraPrev()
     End Sub
 
