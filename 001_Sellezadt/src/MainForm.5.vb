@@ -1,6 +1,6 @@
 Partial Public Class MainForm
 
-    'タイトル画面タブ (issue 7)
+    'タイトル画面タブ
 
     ''' <summary>
     ''' psの設定をこのタブのコントロールとプレビューに反映する（MeStartingFlag = True の間に呼ばれる）
@@ -230,6 +230,7 @@ Partial Public Class MainForm
         ps.ScreenSize = If(ScreenSize3.Checked, 2, If(ScreenSize2.Checked, 1, 0))
         SetScreenSize()
         DrawTittlePrev()
+        DrawMsgWndPrev()
     End Sub
 
     Private Sub VoiceOptCheck_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VoiceOptCheck.CheckedChanged

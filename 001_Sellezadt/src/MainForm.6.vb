@@ -1,6 +1,6 @@
 Partial Public Class MainForm
 
-    'ゲーム画面タブ・共通設定 (issue 8)
+    'ゲーム画面タブ・共通設定
 
     ''' <summary>
     ''' psの設定をこのタブのコントロールとプレビューに反映する（MeStartingFlag = True の間に呼ばれる）

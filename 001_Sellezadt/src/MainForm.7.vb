@@ -1,6 +1,6 @@
 Partial Public Class MainForm
 
-    'イベント作成タブ (issue 9)
+    'イベント作成タブ
 
     ''' <summary>
     ''' psの設定をこのタブのコントロールとプレビューに反映する（MeStartingFlag = True の間に呼ばれる）

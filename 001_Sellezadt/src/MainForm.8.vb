@@ -1,6 +1,6 @@
 Partial Public Class MainForm
 
-    'おまけ（アルバム）画面タブ (issue 10)
+    'おまけ（アルバム）画面タブ
 
     ''' <summary>
     ''' psの設定をこのタブのコントロールとプレビューに反映する（MeStartingFlag = True の間に呼ばれる）

@@ -1,6 +1,6 @@
 Partial Public Class MainForm
 
-    'スタッフロールタブ (issue 11)
+    'スタッフロールタブ
 
     ''' <summary>
     ''' psの設定をこのタブのコントロールとプレビューに反映する（MeStartingFlag = True の間に呼ばれる）

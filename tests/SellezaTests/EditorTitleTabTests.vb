@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports Selleza_dt
 
 ''' <summary>
-''' The editor's title-screen tab (issue 7), driven through MainForm's controls.
+''' The editor's title-screen tab, driven through MainForm's controls.
 ''' </summary>
 Public Class EditorTitleTabTests
 
@@ -23,6 +23,7 @@ Public Class EditorTitleTabTests
         f.ScreenSize3.Checked = True
         Assert.Equal(New Size(1024, 768), New Size(f.ps.Resol_Width, f.ps.Resol_Height))
         Assert.Equal("1024×768", f.ScreenSize3.Text)
+        Assert.Equal(16.0F, GetType(MainForm).GetField("md_MsgWnd", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f).fnt.Size)   ' the message-window preview follows
         f.ScreenRatio1.Checked = True
         Assert.Equal(New Size(768, 768), New Size(f.ps.Resol_Width, f.ps.Resol_Height))
         Assert.Equal("600×600", f.ScreenSize2.Text)
