@@ -82,30 +82,30 @@ Public Class Crypto
                 aes.IV = ResizeBytesArray(bsKey, aes.IV.Length)
 
                 '暗号化されたファイルを読み込むためのFileStreamを作成する
-                Dim inFs As New System.IO.FileStream(decFilePath, System.IO.FileMode.Open,
-                                                     System.IO.FileAccess.Read)
-                '復号化して読み込むためのStreamを作成する
-                Dim decryptor As System.Security.Cryptography.ICryptoTransform = aes.CreateDecryptor()
-                Dim cs As New System.Security.Cryptography.CryptoStream(inFs, decryptor,
-                                                                        System.Security.Cryptography.CryptoStreamMode.Read)
+                Using inFs As New System.IO.FileStream(decFilePath, System.IO.FileMode.Open,
+                                                         System.IO.FileAccess.Read)
+                    '復号化して読み込むためのStreamを作成する
+                    Dim decryptor As System.Security.Cryptography.ICryptoTransform = aes.CreateDecryptor()
+                    Using cs As New System.Security.Cryptography.CryptoStream(inFs, decryptor,
+                                                                                System.Security.Cryptography.CryptoStreamMode.Read)
 
-                '復号化したファイルを書き込むためのFileStreamを作成する
-                Dim outStream As New System.IO.FileStream(outFolderPath + "\" + FileName,
-                    System.IO.FileMode.Create, System.IO.FileAccess.Write)
+                        '復号化したファイルを書き込むためのFileStreamを作成する
+                        Using outStream As New System.IO.FileStream(outFolderPath + "\" + FileName,
+                                System.IO.FileMode.Create, System.IO.FileAccess.Write)
 
-                'ファイルの内容を読み込む
-                Dim bytes(255) As Byte
-                Dim len As Integer
-                Do
-                    len = cs.Read(bytes, 0, bytes.Length)
-                    If len > 0 Then
-                        outStream.Write(bytes, 0, len)
-                    End If
-                Loop While len > 0
+                            'ファイルの内容を読み込む
+                            Dim bytes(255) As Byte
+                            Dim len As Integer
+                            Do
+                                len = cs.Read(bytes, 0, bytes.Length)
+                                If len > 0 Then
+                                    outStream.Write(bytes, 0, len)
+                                End If
+                            Loop While len > 0
 
-                cs.Close()
-                inFs.Close()
-                outStream.Close()
+                        End Using
+                    End Using
+                End Using
             Catch ex As Exception
                 MainForm.CopyErrorFlag = True
             End Try

@@ -1,4 +1,4 @@
-Imports System.Threading
+﻿Imports System.Threading
 
 Public Class EventPrevForm
 
@@ -387,6 +387,7 @@ Public Class EventPrevForm
                     ' that line is a closing </label tag, the next advance reaches a line without
                     ' // and ends the preview.
                     LinePointer += 1
+                    If LinePointer > ExeEventScript.Items.Count - 1 Then Exit Do
                     StrLength = CStr(ExeEventScript.Items(LinePointer)).IndexOf("</label ")
                     If StrLength = 0 Then
                         WaitToExitFlag = True
@@ -537,11 +538,10 @@ Public Class EventPrevForm
         ' The position number is taken after the last comma, so the file part may itself contain
         ' commas. 0 is center, 1 is left and 2 is right, matching the order of the StandPic array.
         Dim DrawLoc As Integer = FilePath.LastIndexOf(",")
-        Dim StandLoc As Integer = CInt(FilePath.Substring(DrawLoc + 1))
-
-        FilePath = FilePath.Remove(DrawLoc)
 
         If DrawLoc > -1 Then
+            Dim StandLoc As Integer = CInt(FilePath.Substring(DrawLoc + 1))
+            FilePath = FilePath.Remove(DrawLoc)
 
             'ピクチャボックスのプレビュー
             If StandPicFlag(StandLoc) = False Then
@@ -729,7 +729,9 @@ Public Class EventPrevForm
                 ' The highlight box is drawn only behind the selected row, and only while
                 ' SelectBlink is on.
                 If ChoiceSelectNo = i And SelectBlink Then
-                    g.FillRectangle(New SolidBrush(MW_RectColor), SelectStrPoint(i).X, SelectStrPoint(i).Y, SelectStrSize(i).Width, SelectStrSize(i).Height)
+                    Using RectBrush As New SolidBrush(MW_RectColor)
+                        g.FillRectangle(RectBrush, SelectStrPoint(i).X, SelectStrPoint(i).Y, SelectStrSize(i).Width, SelectStrSize(i).Height)
+                    End Using
                 End If
 
                 DrawShadowText(g, SelectStr(i, 0), md_MsgWnd.fnt, New Point(SelectStrPoint(i).X + 1, SelectStrPoint(i).Y + 1), md_MsgWnd.ShadowOpt, md_MsgWnd.ShadowColor)

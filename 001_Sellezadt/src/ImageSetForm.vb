@@ -265,6 +265,8 @@ Public Class ImageSetForm
             If TransparentOptCheck.Checked Then dstImg.MakeTransparent(dstImg.GetPixel(0, 0))
             '縮小して貼り付け
             g.DrawImage(dstImg, 0, 0, TempPrevPic.Width, TempPrevPic.Height)
+            dstImg.Dispose()
+            g.Dispose()
 
             'プレビューの反映
             PrevPic.Image = TempPrevPic.Image
@@ -325,7 +327,8 @@ Public Class ImageSetForm
             'ロード
             tempIcon = New Icon(FilePath, PrevPic.Width, PrevPic.Height)
             'PrevPicにbmp生成
-            PrevPic.Image = New Bitmap(tempIcon.ToBitmap)
+            PrevPic.Image = tempIcon.ToBitmap
+            tempIcon.Dispose()
 
             '成功
             PrevIconDrawing = False

@@ -176,7 +176,8 @@ Partial Public Class MainForm
                 Return "wait;"
             Case "【立ち絵表示】"
                 Dim ci As Integer = Arg.LastIndexOf(",")
-                Return "set_stand_img;" & AddDataFile(Arg.Remove(ci), DataPath, "Img") & Arg.Substring(ci)
+                If ci = -1 Then ci = Arg.Length
+                Return "set_stand_img;" & AddDataFile(Arg.Substring(0, ci), DataPath, "Img") & Arg.Substring(ci)
             Case "【立ち絵削除】"
                 Return "del_stand_img;" & Arg
             Case "【選択肢表示】"

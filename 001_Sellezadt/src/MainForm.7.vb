@@ -130,7 +130,7 @@ Partial Public Class MainForm
                 Return Phoneme & ThumbnailSetForm.GetFileName(Arg, True)
             Case "【立ち絵表示】//"
                 i = Arg.LastIndexOf(",")
-                Return Phoneme & ThumbnailSetForm.GetFileName(Arg.Remove(i), True) & "," & PosName(CInt(Arg.Substring(i + 1)))
+                If i > -1 Then Return Phoneme & ThumbnailSetForm.GetFileName(Arg.Remove(i), True) & "," & PosName(CInt(Arg.Substring(i + 1)))
             Case "【立ち絵削除】//"
                 Return Phoneme & PosName(CInt(Arg))
         End Select

@@ -71,7 +71,7 @@ Public Class StaffrollPrevForm
         ReDim TempArray(0)
         ' MsgPreservation fills TempArray with one page per "<p>" piece, and StaffRollMsg ends up
         ' as a copy of it.
-        ReDim Me.StaffRollMsg(MsgPreservation(ps.StaffrollMsg, TempArray))
+        ReDim Me.StaffRollMsg(MsgPreservation(If(ps.StaffrollMsg, ""), TempArray))
         Me.StaffRollMsg = TempArray.Clone
 
         '一応確認
@@ -222,6 +222,7 @@ Public Class StaffrollPrevForm
         '背景に文字を描画
         Main = Me.StaffRollPic
         Main.Refresh()
+        If Main.Image IsNot Nothing Then Main.Image.Dispose()
         Main.Image = New Bitmap(Main.Width, Main.Height)
         sf = Graphics.FromImage(Main.Image)
 
@@ -231,10 +232,11 @@ Public Class StaffrollPrevForm
             ' Font sizes scale with Ratio: at 1.25, 20 becomes 25 and 14 becomes 18 after CInt
             ' rounding.
             myPath = New GraphicsPath()
+            Dim myFamily As New FontFamily("ＭＳ ゴシック")
             'テキスト描画方式
             myPath.AddString( _
                 LineFeedConv(Me.StaffRollMsg(Me.MsgPointer)), _
-                New FontFamily("ＭＳ ゴシック"), _
+                myFamily, _
                 System.Drawing.FontStyle.Bold, _
                 CInt(20 * Me.Ratio), _
                 New Point(0, 0), _
@@ -243,20 +245,24 @@ Public Class StaffrollPrevForm
             sf.FillPath(Brushes.White, myPath)
             '縁取り
             sf.DrawPath(Pens.DarkSlateGray, myPath)
+            myPath.Dispose()
+            myFamily.Dispose()
         Else
             '描画範囲を指定
             myRectF = New RectangleF(0, 0, Main.Width, Main.Height)
             '背景をもとの画像で塗り潰す
             sf.FillRectangle(Brushes.Transparent, myRectF)
             '文字描画
+            Dim myFont As New Font("ＭＳ ゴシック", CInt(14 * Me.Ratio), FontStyle.Bold)
             sf.DrawString(LineFeedConv(Me.StaffRollMsg(Me.MsgPointer)), _
-                            New Font("ＭＳ ゴシック", CInt(14 * Me.Ratio), FontStyle.Bold), _
+                            myFont, _
                             Brushes.White, _
                             myRectF)
+            myFont.Dispose()
 
         End If
 
-        ' Only the Graphics is released; the bitmap stays as StaffRollPic.Image.
+        ' The Graphics is released; the bitmap stays as StaffRollPic.Image until the next page.
         sf.Dispose()
         Main = Nothing
     End Sub

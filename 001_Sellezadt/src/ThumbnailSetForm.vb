@@ -148,7 +148,7 @@ Public Class ThumbnailSetForm
                 Thumbnail_LineNoTxt.Maximum = 1
 
                 'Thumbnail_LabelListの初期化
-                Thumbnail_LabelList.SelectedIndex = 0
+                If Thumbnail_LabelList.Items.Count > 0 Then Thumbnail_LabelList.SelectedIndex = 0
 
                 'メッセージを表示
                 MessageBox.Show("指定されたラベルはリストに登録されていません", "警告", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -158,7 +158,7 @@ Public Class ThumbnailSetForm
             'Thumbnail_LabelList.SelectedIndexChangedで初期化処理が行なわれる。
         Else
             'ラベル名の指定が無い場合
-            Thumbnail_LabelList.SelectedIndex = 0
+            If Thumbnail_LabelList.Items.Count > 0 Then Thumbnail_LabelList.SelectedIndex = 0
         End If
 
         ShownFormFlag = True
@@ -305,11 +305,12 @@ Public Class ThumbnailSetForm
                         ElseIf ImagePos = "2" Then
                             ScriptArg = ",右"
                         End If
-                        ScriptPhoneme = ScriptPhoneme.Remove(DelSIb)
+                        If DelSIb > -1 Then ScriptPhoneme = ScriptPhoneme.Remove(DelSIb)
                         ScriptPhoneme = Phoneme & "//" & GetFileName(ScriptPhoneme) & ScriptArg
                         Thumbnail_ScriptList.Items.Add(ScriptPhoneme)
                     ElseIf Phoneme = "【立ち絵削除】" Then
-                        ' A position other than 0, 1 or 2 adds no row.
+                        ' A position other than 0, 1 or 2 is shown as written, so the row still
+                        ' counts as a line.
                         Dim ImagePos As String = ScriptPhoneme.Substring(DelSI + 2)
                         If ImagePos = "0" Then
                             Thumbnail_ScriptList.Items.Add(Phoneme + "//中央")
@@ -317,6 +318,8 @@ Public Class ThumbnailSetForm
                             Thumbnail_ScriptList.Items.Add(Phoneme + "//左")
                         ElseIf ImagePos = "2" Then
                             Thumbnail_ScriptList.Items.Add(Phoneme + "//右")
+                        Else
+                            Thumbnail_ScriptList.Items.Add(ScriptPhoneme)
                         End If
                     Else
                         ScriptPhoneme = ScriptPhoneme.Substring(DelSI + 2)
@@ -380,7 +383,7 @@ Public Class ThumbnailSetForm
 
     Private Sub Thumbnail_LabelList_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Thumbnail_LabelList.DoubleClick
         ' Setting the text runs TextChanged, which enables OK when the name is listed.
-        Thumbnail_LabelNameTxt.Text = Thumbnail_LabelList.Items(SelectedLabelIndex)
+        If SelectedLabelIndex > -1 Then Thumbnail_LabelNameTxt.Text = Thumbnail_LabelList.Items(SelectedLabelIndex)
     End Sub
 
     Private Sub Thumbnail_LabelNameTxt_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Thumbnail_LabelNameTxt.TextChanged
@@ -388,7 +391,7 @@ Public Class ThumbnailSetForm
 
             ValueChangedFlag = False
 
-            If Thumbnail_LabelNameTxt.Text = CStr(Thumbnail_LabelList.Items(SelectedLabelIndex)) Then
+            If SelectedLabelIndex > -1 AndAlso Thumbnail_LabelNameTxt.Text = CStr(Thumbnail_LabelList.Items(SelectedLabelIndex)) Then
                 'キーから表示中のラベル名と一致する名前に書き換えられた場合
                 'Thumbnail_LineNoTxtの設定
                 If Thumbnail_ScriptList.Items.Count > 0 Then

@@ -70,11 +70,11 @@ Public Class XmlSerialize
         'オブジェクトの型を指定する
         Dim serializer As New XmlSerializer(GetType(ProjectSetting))
         'ファイルを開く
-        Dim fs As New FileStream(FilePath, FileMode.Open, FileAccess.Read)
-        ps = CType(serializer.Deserialize(fs), ProjectSetting)
+        Using fs As New FileStream(FilePath, FileMode.Open, FileAccess.Read)
+            ps = CType(serializer.Deserialize(fs), ProjectSetting)
 
-        '閉じる
-        fs.Close()
+            '閉じる
+        End Using
 
     End Sub
 
@@ -97,11 +97,11 @@ Public Class XmlSerialize
         'オブジェクトの型を指定する
         Dim serializer As New XmlSerializer(GetType(AppSetting))
         'ファイルを開く
-        Dim fs As New FileStream(FilePath, FileMode.Open, FileAccess.Read)
-        aps = CType(serializer.Deserialize(fs), AppSetting)
+        Using fs As New FileStream(FilePath, FileMode.Open, FileAccess.Read)
+            aps = CType(serializer.Deserialize(fs), AppSetting)
 
-        '閉じる
-        fs.Close()
+            '閉じる
+        End Using
     End Sub
 
 End Class

@@ -63,4 +63,22 @@ Public Class EditorAlbumTests
         Assert.Equal(1, GetType(ExtraPrevForm).GetField("PageCount", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(epf))
         epf.Dispose()
     End Sub
+
+    ''' <summary>
+    ''' A removal at an unknown position still counts as a line of its label, and a script without
+    ''' labels opens the dialog with an empty list.
+    ''' </summary>
+    <Fact>
+    Public Sub ThumbnailDialogListsEveryLineOfTheLabel()
+        Dim ps As New ProjectSetting With {.EventScript = "<label A>$$【立ち絵削除】//5$$【クリック待ち】//$$</label A>$$"}
+        Dim tsf As New ThumbnailSetForm(ps) With {.Thumbnail_Img = "Nothing", .Thumbnail_LabelName = "A", .Thumbnail_LineNo = 2}
+        tsf.Show()
+        Assert.Equal("【クリック待ち】//", tsf.Thumbnail_ScriptTxt.Text)
+        tsf.Close()
+        ps.EventScript = ""
+        tsf = New ThumbnailSetForm(ps) With {.Thumbnail_Img = "Nothing", .Thumbnail_LabelName = "", .Thumbnail_LineNo = 1}
+        tsf.Show()
+        Assert.Empty(tsf.Thumbnail_ScriptList.Items)
+        tsf.Close()
+    End Sub
 End Class

@@ -52,7 +52,9 @@ Public Class PreviewTests
     <Fact>
     Public Sub EventPreviewShowsImageAndTextThenStepsToTheChoice()
         Dim ps As ProjectSetting = Project()
-        ps.EventScript = "<label main>$$【グラフィック表示】//" & Png("ev.png", Color.SteelBlue) & "$$【テキスト表示】//Hello<br>World$$【クリック待ち】//$$" &
+        ' A stand line without its ",position" is passed over.
+        ps.EventScript = "<label main>$$【グラフィック表示】//" & Png("ev.png", Color.SteelBlue) & "$$【立ち絵表示】//" & Png("st.png", Color.Red) &
+            "$$【テキスト表示】//Hello<br>World$$【クリック待ち】//$$" &
             "【選択肢表示】//<""Go on"":main>,<""Stop"":b>$$</label main>$$<label b>$$</label b>$$"
         Dim f As New EventPrevForm("main", ps)
         f.Show()
@@ -119,6 +121,14 @@ Public Class PreviewTests
         Member(f, "StaffRollTimer_Tick", f, EventArgs.Empty)
 
         Assert.True(Has(f.StaffRollPic.Image, Color.White))
+        Dialogs.Answer(Sub() f.Close(), DialogResult.OK)
+
+        ' A project without a staff-roll text rolls one empty page.
+        ps.StaffrollMsg = Nothing
+        f = New StaffrollPrevForm(ps)
+        f.Show()
+        Application.DoEvents()
+        Assert.True(f.StaffRollTimer.Enabled)
         Dialogs.Answer(Sub() f.Close(), DialogResult.OK)
     End Sub
 
