@@ -53,32 +53,32 @@ Public Class Crypto
         rijndael.IV() = ResizeBytesArray(tmpKeyBytes, rijndael.BlockSize \ 8)
 
         '読み込むファイルを作成し、CryptoStreamのオブジェクトを作成
-        Dim fs As FileStream = New FileStream(decFolderPath & "\" & fileName, FileMode.Open, FileAccess.Read)
+        Using fs As FileStream = New FileStream(decFolderPath & "\" & fileName, FileMode.Open, FileAccess.Read)
 
-        Dim tf As ICryptoTransform = rijndael.CreateDecryptor
+            Dim tf As ICryptoTransform = rijndael.CreateDecryptor
 
-        Dim cs As CryptoStream = New CryptoStream(fs, tf, CryptoStreamMode.Read)
+            Using cs As CryptoStream = New CryptoStream(fs, tf, CryptoStreamMode.Read)
 
-        '書き込むファイルを作成
-        Dim fsout As FileStream = New FileStream(MainForm.TempFolderPath & "\" & fileName, FileMode.Create, FileAccess.Write)
+                '書き込むファイルを作成
+                Using fsout As FileStream = New FileStream(MainForm.TempFolderPath & "\" & fileName, FileMode.Create, FileAccess.Write)
 
-        Dim readLen As Integer
+                    Dim readLen As Integer
 
-        ReDim plainTimeBytes(255)
+                    ReDim plainTimeBytes(255)
 
-        Do
+                    Do
 
-            readLen = cs.Read(plainTimeBytes, 0, plainTimeBytes.Length)
+                        readLen = cs.Read(plainTimeBytes, 0, plainTimeBytes.Length)
 
-            If readLen > 0 Then
-                fsout.Write(plainTimeBytes, 0, readLen)
-            End If
+                        If readLen > 0 Then
+                            fsout.Write(plainTimeBytes, 0, readLen)
+                        End If
 
-        Loop While readLen > 0
+                    Loop While readLen > 0
 
-        cs.Close()
-        fs.Close()
-        fsout.Close()
+                End Using
+            End Using
+        End Using
 
     End Sub
 

@@ -608,7 +608,7 @@ Public Class MainForm
                         If count >= 2 Then
 
                             ExeEventScript.Items.RemoveAt(i)
-                            ExeEventScript.Items.Insert(i, ("select;<""" + ConvStr.Remove(ConvStr.Length - 3)))
+                            ExeEventScript.Items.Insert(i, ("select;<""" + ConvStr + TempStr))
 
                         End If
 
@@ -3087,15 +3087,15 @@ JUML1:
         'ファイルパスと表示位置番号を分解
         Dim CommaPos As Integer = FileName.LastIndexOf(",")
 
-        '表示位置番号とファイルパスを切り分ける
-        Dim dNo As Integer = CInt(FileName.Substring(CommaPos + 1))
-        ' The split uses the last comma, so the file path may itself contain commas: chara,a.png,2
-        ' gives file chara,a.png at position 2. Positions are StandPic indices: 0 centre, 1 left,
-        ' 2 right.
-        FileName = FileName.Remove(CommaPos)
-
         'カンマが存在するか否か
         If CommaPos > -1 Then
+
+            '表示位置番号とファイルパスを切り分ける
+            Dim dNo As Integer = CInt(FileName.Substring(CommaPos + 1))
+            ' The split uses the last comma, so the file path may itself contain commas: chara,a.png,2
+            ' gives file chara,a.png at position 2. Positions are StandPic indices: 0 centre, 1 left,
+            ' 2 right.
+            FileName = FileName.Remove(CommaPos)
 
             'すでに指定の位置に立ち絵が表示されている場合、描画順位の初期化を行わず上書き
             If Not StandPicFlag(dNo) Then
@@ -3493,7 +3493,9 @@ JUML1:
                 ' on True, so the chosen option is left highlighted.
                 If ChoiceSelectNo = i And SelectBlink Then
 
-                    g.FillRectangle(New SolidBrush(GameSetting.MW_RectColor), SelectStrPoint(i).X, SelectStrPoint(i).Y, SelectStrSize(i).Width, SelectStrSize(i).Height)
+                    Using RectBrush As New SolidBrush(GameSetting.MW_RectColor)
+                        g.FillRectangle(RectBrush, SelectStrPoint(i).X, SelectStrPoint(i).Y, SelectStrSize(i).Width, SelectStrSize(i).Height)
+                    End Using
 
                 End If
 
@@ -3903,14 +3905,17 @@ JUML1:
             If GameSetting.StaffrollMode = 0 Then
 
                 Dim gh As New Drawing2D.GraphicsPath
+                Dim ghFamily As New FontFamily("ＭＳ ゴシック")
 
                 ' Style 1 is FontStyle.Bold. <br> tags are turned into line breaks first.
-                gh.AddString(LineFeedConv(GameSetting.StaffrollMsg(MsgPointer)), New FontFamily("ＭＳ ゴシック"), _
+                gh.AddString(LineFeedConv(GameSetting.StaffrollMsg(MsgPointer)), ghFamily, _
                      1, CInt(20 * DrawRatio), New Point(0, 0), StringFormat.GenericDefault)
 
                 '文字列描画
                 g.FillPath(Brushes.White, gh)
                 g.DrawPath(Pens.DarkSlateGray, gh)
+                gh.Dispose()
+                ghFamily.Dispose()
 
             Else
 
@@ -3918,8 +3923,10 @@ JUML1:
 
                 g.FillRectangle(Brushes.Transparent, DrawArea)
 
-                g.DrawString(LineFeedConv(GameSetting.StaffrollMsg(MsgPointer)), New Font("ＭＳ ゴシック", CInt(14 * DrawRatio), FontStyle.Bold), _
+                Dim DrawFont As New Font("ＭＳ ゴシック", CInt(14 * DrawRatio), FontStyle.Bold)
+                g.DrawString(LineFeedConv(GameSetting.StaffrollMsg(MsgPointer)), DrawFont, _
                              Brushes.White, DrawArea)
+                DrawFont.Dispose()
 
             End If
 

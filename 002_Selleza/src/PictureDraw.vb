@@ -37,11 +37,15 @@ Partial Public Class PictureDraw
 
                 Return True
             Catch ex As Exception
+                IO.File.Delete(MainForm.TempFolderPath + "\" + FileName)
                 MessageBox.Show("指定ファイル（" + FileName + "）を表示できません" + vbCrLf + "ファイルは有効なイメージファイルではありません", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return False
+            Finally
+                g.Dispose()
             End Try
 
         Else
+            g.Dispose()
             Return False
         End If
     End Function

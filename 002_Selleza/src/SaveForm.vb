@@ -358,6 +358,7 @@ Public Class SaveForm
         Dim TempGraphics As System.Drawing.Graphics
         With Me.TempSavePic
             .Refresh()
+            If .Image IsNot Nothing Then .Image.Dispose()
             .Image = New System.Drawing.Bitmap(.Size.Width, .Size.Height)
             TempGraphics = System.Drawing.Graphics.FromImage(.Image)
 
@@ -365,7 +366,9 @@ Public Class SaveForm
                 If Me._SaveNo = i Then
                     ' The highlight is filled before the text so the text stays on top. The shadow
                     ' is offset one pixel right and down, beneath the main text.
-                    TempGraphics.FillRectangle(New System.Drawing.SolidBrush(GameSetting.MW_RectColor), SaveStrPoint(i).X, SaveStrPoint(i).Y, SaveStrSize(i).Width, SaveStrSize(i).Height)
+                    Using RectBrush As New System.Drawing.SolidBrush(GameSetting.MW_RectColor)
+                        TempGraphics.FillRectangle(RectBrush, SaveStrPoint(i).X, SaveStrPoint(i).Y, SaveStrSize(i).Width, SaveStrSize(i).Height)
+                    End Using
                 End If
                 DrawShadowText(TempGraphics, SaveStr(i), GameSetting.MW_Font, New Point(SaveStrPoint(i).X + 1, SaveStrPoint(i).Y + 1), GameSetting.MW_ShadowOpt, GameSetting.MW_ShadowColor)
                 System.Windows.Forms.TextRenderer.DrawText(TempGraphics, SaveStr(i), GameSetting.MW_Font, SaveStrPoint(i), GameSetting.MW_FontColor, System.Windows.Forms.TextFormatFlags.NoPrefix)

@@ -21,13 +21,13 @@ Public Class XmlSerialize
         Dim Serializer As New XmlSerializer(GetType(UserSetting))
 
         ' FileMode.Open throws if the file does not exist.
-        Dim FS As New FileStream(FilePath, FileMode.Open)
+        Using FS As New FileStream(FilePath, FileMode.Open)
 
-        ' Replaces the caller's variable with a new instance; the Object result is cast
-        ' implicitly.
-        us = Serializer.Deserialize(FS)
+            ' Replaces the caller's variable with a new instance; the Object result is cast
+            ' implicitly.
+            us = Serializer.Deserialize(FS)
 
-        FS.Close()
+        End Using
     End Sub
     Public Shared Sub S_Serialize(ByVal FilePath As String, ByVal sd As SaveData)
         Dim Serializer As New XmlSerializer(GetType(SaveData))
@@ -42,12 +42,12 @@ Public Class XmlSerialize
     Public Shared Sub S_DeSerialize(ByVal FilePath As String, ByRef sd As SaveData)
         Dim Serializer As New XmlSerializer(GetType(SaveData))
 
-        Dim FS As New FileStream(FilePath, FileMode.Open)
+        Using FS As New FileStream(FilePath, FileMode.Open)
 
-        ' The caller's SaveData reference is replaced, not updated in place.
-        sd = Serializer.Deserialize(FS)
+            ' The caller's SaveData reference is replaced, not updated in place.
+            sd = Serializer.Deserialize(FS)
 
-        FS.Close()
+        End Using
     End Sub
 
 

@@ -32,7 +32,7 @@ Public Class BuildTests
             .StaffrollMsg = "A<br>B<p>C"
             .ThumbnailSetting = "<" & png & " :メイン,1>,<" & png & ",true :b,2>"
             .EventScript = "<label メイン>$$【グラフィック表示】//" & png & "$$【テキスト表示】//一<br>二$$【クリック待ち】//$$" &
-                "【立ち絵表示】//" & png & ",true,1$$【選択肢表示】//<""行く"":b>,<""戻る"":メイン>$$</label メイン>$$<label b>$$【立ち絵削除】//1$$</label b>$$"
+                "【立ち絵表示】//" & png & ",true,1$$【立ち絵表示】//" & png & "$$【選択肢表示】//<""行く"":b>,<""戻る"":メイン>,<""残る"":b>$$</label メイン>$$<label b>$$【立ち絵削除】//1$$</label b>$$"
         End With
         Assert.True(editor.BuildGame(game))
         Assert.True(File.Exists(Path.Combine(game, "Selleza.exe")))
@@ -51,8 +51,8 @@ Public Class BuildTests
             Assert.Equal(127, player.MsgWndPic.BackColor.A) ' 半透明で表示する（MW_BgColorOpt）
             Assert.Equal({"a.png", "a.png,true"}, Selleza.GameSetting.ThumbnailImg)
             Assert.Equal({"メイン,1", "b,2"}, Selleza.GameSetting.ThumbnailSetting)
-            Assert.Equal({"<label メイン>", "set_img;a.png", "set_txt;一<br>二", "wait;", "set_stand_img;a.png,true,1",
-                          "select;<""行く"":b>,<""戻る"":メイン>", "exit;", "</label メイン>", "<label b>", "del_stand_img;1", "exit;", "</label b>"},
+            Assert.Equal({"<label メイン>", "set_img;a.png", "set_txt;一<br>二", "wait;", "set_stand_img;a.png,true,1", "set_stand_img;a.png",
+                          "select;<""行く"":b>,<""戻る"":メイン>,<""残る"":b>", "exit;", "</label メイン>", "<label b>", "del_stand_img;1", "exit;", "</label b>"},
                          player.ExeEventScript.Items.Cast(Of String)())
             player.Close()
         Finally
