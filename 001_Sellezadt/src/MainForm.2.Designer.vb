@@ -1,7 +1,6 @@
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    '* メイン画面デザイナコード部分 パート3 *'
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponentPart3()
         '
