@@ -892,24 +892,24 @@ Public Class MainForm
     Private Function GetSizeStructure(ByVal SizeStr As String) As Size
 
         Dim FindFlag As Boolean = False
-        Dim ConvPoint, bPoint, rPoint As Integer
+        Dim SizeWidth, commaPoint, SizeHeight As Integer
 
         Do While Not FindFlag
 
             ' Input has the form width,height, so 640,480 gives Size(640, 480). With more commas
             ' only the last two numbers count (1,2,3 gives 2 and 3). With no comma, the value
             ' becomes the height and the width stays 0. A non-numeric part makes CInt throw.
-            bPoint = SizeStr.IndexOf(",")
+            commaPoint = SizeStr.IndexOf(",")
 
             '幅を取り出し、残った方を高さとする
-            If bPoint > -1 Then
+            If commaPoint > -1 Then
 
-                ConvPoint = CInt(SizeStr.Remove(bPoint))
-                SizeStr = SizeStr.Substring(bPoint + 1)
+                SizeWidth = CInt(SizeStr.Remove(commaPoint))
+                SizeStr = SizeStr.Substring(commaPoint + 1)
 
             Else
 
-                rPoint = CInt(SizeStr)
+                SizeHeight = CInt(SizeStr)
                 FindFlag = True
 
             End If
@@ -917,7 +917,7 @@ Public Class MainForm
         Loop
 
         Dim sz As Size
-        sz = New Size(ConvPoint, rPoint)
+        sz = New Size(SizeWidth, SizeHeight)
         Return sz
 
     End Function
@@ -930,23 +930,23 @@ Public Class MainForm
     Private Function GetPointStructure(ByVal PosStr As String) As Point
 
         Dim FindFlag As Boolean = False
-        Dim ConvPoint, bPoint, rPoint As Integer
+        Dim PosX, commaPoint, PosY As Integer
 
         Do While Not FindFlag
 
             ' Same rules as GetSizeStructure for x,y: 120,300 gives Point(120, 300). The last two
             ' numbers win, and a lone number becomes y.
-            bPoint = PosStr.IndexOf(",")
+            commaPoint = PosStr.IndexOf(",")
 
             'x座標Remove()
-            If bPoint > -1 Then
+            If commaPoint > -1 Then
 
-                ConvPoint = CInt(PosStr.Remove(bPoint))
-                PosStr = PosStr.Substring(bPoint + 1)
+                PosX = CInt(PosStr.Remove(commaPoint))
+                PosStr = PosStr.Substring(commaPoint + 1)
 
             Else
 
-                rPoint = CInt(PosStr)
+                PosY = CInt(PosStr)
                 FindFlag = True
 
             End If
@@ -954,7 +954,7 @@ Public Class MainForm
         Loop
 
         Dim pos As Point
-        pos = New Point(ConvPoint, rPoint)
+        pos = New Point(PosX, PosY)
         Return pos
 
     End Function
