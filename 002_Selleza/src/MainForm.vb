@@ -916,9 +916,7 @@ Public Class MainForm
 
         Loop
 
-        Dim sz As Size
-        sz = New Size(SizeWidth, SizeHeight)
-        Return sz
+        Return New Size(SizeWidth, SizeHeight)
 
     End Function
 
@@ -953,9 +951,7 @@ Public Class MainForm
 
         Loop
 
-        Dim pos As Point
-        pos = New Point(PosX, PosY)
-        Return pos
+        Return New Point(PosX, PosY)
 
     End Function
 
