@@ -631,19 +631,19 @@ Public Class MainForm
     Private Sub MakeLocalAppFolder()
 
         Dim CharPos As Integer
-        Dim fn As String
+        Dim FolderName As String
         CharPos = My.Application.Info.DirectoryPath.LastIndexOfAny("\/".ToCharArray())
         ' The player's folder name keys the per-user data, so two games in folders with the same
         ' name share one Save.dat. SetEventAdminInfo then rebuilds it whenever the game title
         ' differs. A folder name that comes out empty falls back to Game.
-        fn = My.Application.Info.DirectoryPath.Substring(CharPos + 1)
-        If fn = "" Then
+        FolderName = My.Application.Info.DirectoryPath.Substring(CharPos + 1)
+        If FolderName = "" Then
 
-            fn = "Game"
+            FolderName = "Game"
 
         End If
 
-        LocalAppFolderPath = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\Selleza\" + fn
+        LocalAppFolderPath = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\Selleza\" + FolderName
 
         ' The shipped UserSetting.dat is copied only when no per-user copy exists, so settings
         ' changed in the option dialog survive restarts.
@@ -689,7 +689,7 @@ Public Class MainForm
         '■========EventScriptのラベル情報出力(AdminLabel関連)
 
         'AdminLabel数
-        Dim sIndex As Integer = 0
+        Dim LabelCount As Integer = 0
 
         'EventScriptのラベル情報格納処理（新規Saveデータ作成に必要）
         For i As Integer = 0 To ExeEventScript.Items.Count - 1
@@ -702,16 +702,16 @@ Public Class MainForm
             If TempStr.IndexOf("<label ") = 0 Then
 
                 'Label数Up
-                sIndex += 1
+                LabelCount += 1
 
-                ReDim Preserve AdminLabelName(sIndex - 1)
-                ReDim Preserve AdminLabelFlag(sIndex - 1)
+                ReDim Preserve AdminLabelName(LabelCount - 1)
+                ReDim Preserve AdminLabelFlag(LabelCount - 1)
 
                 TempStr = TempStr.Substring(7)
                 TempStr = TempStr.Remove(TempStr.Length - 1)
 
-                AdminLabelName(sIndex - 1) = TempStr
-                AdminLabelFlag(sIndex - 1) = False
+                AdminLabelName(LabelCount - 1) = TempStr
+                AdminLabelFlag(LabelCount - 1) = False
 
             End If
 
