@@ -2846,7 +2846,7 @@ Public Class MainForm
                         If ms.BGMPlaying And EventBGM = FileStr Then
 
                             'すでに再生中のため次の行へ
-                            GoTo JUML1
+                            GoTo NextLine
 
                         Else
 
@@ -2886,7 +2886,7 @@ Public Class MainForm
 
                             End If
 
-                            ' Both pointers advance here because the Return below skips JUML1.
+                            ' Both pointers advance here because the Return below skips NextLine.
                             ' Resuming then starts on the line after the wait.
                             LabelLinePointer += 1
 
@@ -3008,7 +3008,7 @@ Public Class MainForm
 
             End If
 
-JUML1:
+NextLine:
 
             '実行ラベルポインタ・行ポインタを進める
             If Not ExtraPlayFlag Then
