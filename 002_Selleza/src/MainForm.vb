@@ -3087,31 +3087,31 @@ NextLine:
         If CommaPos > -1 Then
 
             '表示位置番号とファイルパスを切り分ける
-            Dim dNo As Integer = CInt(FileName.Substring(CommaPos + 1))
+            Dim StandPos As Integer = CInt(FileName.Substring(CommaPos + 1))
             ' The split uses the last comma, so the file path may itself contain commas: chara,a.png,2
             ' gives file chara,a.png at position 2. Positions are StandPic indices: 0 centre, 1 left,
             ' 2 right.
             FileName = FileName.Remove(CommaPos)
 
             'すでに指定の位置に立ち絵が表示されている場合、描画順位の初期化を行わず上書き
-            If Not StandPicFlag(dNo) Then
+            If Not StandPicFlag(StandPos) Then
 
                 ' Only an empty position is brought to the front. Replacing the image at an
                 ' occupied position keeps its layer.
-                Call ChangeStand_ZOrder(dNo)
+                Call ChangeStand_ZOrder(StandPos)
 
             End If
 
             'フラグを立てる
-            StandPicFlag(dNo) = True
+            StandPicFlag(StandPos) = True
 
             'イメージアップデート
-            PictureDraw.LoadPicture(StandPic(dNo), FileName)
+            PictureDraw.LoadPicture(StandPic(StandPos), FileName)
 
             If Not ExtraPlayFlag Then
 
                 '値を一時保持する
-                StandImg(dNo) = FileName
+                StandImg(StandPos) = FileName
 
             End If
 
