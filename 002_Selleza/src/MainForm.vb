@@ -4060,7 +4060,6 @@ NextLine:
 
         Dim FindFlag As Boolean = False
         Dim CutPoint As Integer
-        Dim PreStr As String
 
         Do While Not FindFlag
 
@@ -4069,10 +4068,8 @@ NextLine:
 
             If CutPoint > -1 Then
 
-                PreStr = MsgLine.Remove(CutPoint)
-
                 '改行記号に置き換え
-                MsgLine = PreStr + vbNewLine + MsgLine.Substring(CutPoint + 4)
+                MsgLine = MsgLine.Remove(CutPoint) + vbNewLine + MsgLine.Substring(CutPoint + 4)
 
             Else
 
