@@ -3903,9 +3903,9 @@ NextLine:
                 Dim gh As New Drawing2D.GraphicsPath
                 Dim ghFamily As New FontFamily("ＭＳ ゴシック")
 
-                ' Style 1 is FontStyle.Bold. <br> tags are turned into line breaks first.
+                ' <br> tags are turned into line breaks first.
                 gh.AddString(LineFeedConv(GameSetting.StaffrollMsg(MsgPointer)), ghFamily, _
-                     1, CInt(20 * DrawRatio), New Point(0, 0), StringFormat.GenericDefault)
+                     FontStyle.Bold, CInt(20 * DrawRatio), New Point(0, 0), StringFormat.GenericDefault)
 
                 '文字列描画
                 g.FillPath(Brushes.White, gh)
