@@ -4842,7 +4842,7 @@ NextLine:
     Private Sub ReadTittleFormSetting()
 
         Dim sr_Setup As StreamReader
-        Dim ConvStr As String
+        Dim KeyStr As String
         Dim TittlePicFlag As Boolean = False
         Dim ReadLine As String
         Dim tempPoint As Integer
@@ -4883,9 +4883,9 @@ NextLine:
 
                         'サブコマンド取得
                         Dim temppara As String = ReadLine.Substring(tempPoint + 1)
-                        ConvStr = ReadLine.Remove(tempPoint)
+                        KeyStr = ReadLine.Remove(tempPoint)
 
-                        Select Case ConvStr
+                        Select Case KeyStr
 
                             Case "version_info"
 
@@ -5014,7 +5014,7 @@ NextLine:
     Private Sub ReadTittleFormImg()
 
         Dim sr_Setup As StreamReader
-        Dim ConvStr As String
+        Dim KeyStr As String
         Dim TittlePicFlag As Boolean = False
         Dim ReadLine As String
         Dim tempPoint As Integer
@@ -5048,9 +5048,9 @@ NextLine:
 
                         'サブコマンド取得
                         Dim temppara As String = ReadLine.Substring(tempPoint + 1)
-                        ConvStr = ReadLine.Remove(tempPoint)
+                        KeyStr = ReadLine.Remove(tempPoint)
 
-                        Select Case ConvStr
+                        Select Case KeyStr
 
                             Case "tittle_img"
 
@@ -5118,7 +5118,7 @@ NextLine:
     Private Sub ReadGameFormCommonSetting()
 
         Dim sr As StreamReader
-        Dim ConvStr As String
+        Dim KeyStr As String
         Dim SettingFlag As Boolean = False
         Dim ReadLine As String
         Dim tempPoint As Integer
@@ -5154,9 +5154,9 @@ NextLine:
 
                         'サブコマンド取得
                         Dim temppara As String = ReadLine.Substring(tempPoint + 1)
-                        ConvStr = ReadLine.Remove(tempPoint)
+                        KeyStr = ReadLine.Remove(tempPoint)
 
-                        Select Case ConvStr
+                        Select Case KeyStr
 
                             Case "face_pic_enabled"
 
@@ -5222,7 +5222,7 @@ NextLine:
     Private Sub ReadGameFormCommonImg()
 
         Dim sr_Setup As StreamReader
-        Dim ConvStr As String
+        Dim KeyStr As String
         Dim SettingFlag As Boolean = False
         Dim ReadLine As String
         Dim TempPoint As Integer
@@ -5256,9 +5256,9 @@ NextLine:
 
                         'サブコマンド取得
                         Dim tempPara As String = ReadLine.Substring(TempPoint + 1)
-                        ConvStr = ReadLine.Remove(TempPoint)
+                        KeyStr = ReadLine.Remove(TempPoint)
 
-                        Select Case ConvStr
+                        Select Case KeyStr
 
                             Case "msgwnd_frame_img"
 
@@ -5290,7 +5290,7 @@ NextLine:
     Private Sub ReadExtraFormSetting()
 
         Dim sr_Setup As StreamReader
-        Dim ConvStr As String
+        Dim KeyStr As String
         Dim ExtraFormFlag As Boolean = False
         Dim ReadLine As String
         Dim tempPoint As Integer
@@ -5325,9 +5325,9 @@ NextLine:
 
                         'サブコマンド取得
                         Dim tempPara As String = ReadLine.Substring(tempPoint + 1)
-                        ConvStr = ReadLine.Remove(tempPoint)
+                        KeyStr = ReadLine.Remove(tempPoint)
 
-                        Select Case ConvStr
+                        Select Case KeyStr
 
                             Case "thumbnail_mono_effect"
 
@@ -5477,7 +5477,7 @@ NextLine:
     Private Sub ReadExtraFormImg()
 
         Dim sr_Setup As StreamReader
-        Dim ConvStr As String
+        Dim KeyStr As String
         Dim ExtraFormFlag As Boolean = False
         Dim ReadLine As String
         Dim tempPoint As Integer
@@ -5511,9 +5511,9 @@ NextLine:
 
                         'サブコマンド取得
                         Dim tempPara As String = ReadLine.Substring(tempPoint + 1)
-                        ConvStr = ReadLine.Remove(tempPoint)
+                        KeyStr = ReadLine.Remove(tempPoint)
 
-                        Select Case ConvStr
+                        Select Case KeyStr
 
                             Case "extra_bg_img"
 
