@@ -4843,7 +4843,7 @@ NextLine:
 
         Dim sr_Setup As StreamReader
         Dim KeyStr As String
-        Dim TittlePicFlag As Boolean = False
+        Dim TittleFlag As Boolean = False
         Dim ReadLine As String
         Dim tempPoint As Integer
         'スタッフロール設定行要素数
@@ -4861,12 +4861,12 @@ NextLine:
             ReadLine = sr_Setup.ReadLine()
 
             'タイトル設定行でない場合
-            If Not (TittlePicFlag) Then
+            If Not (TittleFlag) Then
 
                 If ReadLine = "<tittle>" Then
 
                     'タイトルフラグを立てる
-                    TittlePicFlag = True
+                    TittleFlag = True
 
                 End If
 
@@ -5015,7 +5015,7 @@ NextLine:
 
         Dim sr_Setup As StreamReader
         Dim KeyStr As String
-        Dim TittlePicFlag As Boolean = False
+        Dim TittleFlag As Boolean = False
         Dim ReadLine As String
         Dim tempPoint As Integer
 
@@ -5026,12 +5026,12 @@ NextLine:
             ReadLine = sr_Setup.ReadLine()
 
             'タイトル設定行でない場合
-            If Not (TittlePicFlag) Then
+            If Not (TittleFlag) Then
 
                 If ReadLine = "<tittle>" Then
 
                     'タイトルフラグを立てる
-                    TittlePicFlag = True
+                    TittleFlag = True
 
                 End If
 
