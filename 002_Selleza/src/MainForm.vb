@@ -2778,7 +2778,7 @@ Public Class MainForm
 
             Dim TempStr As String = CStr(ExeEventScript.Items(LinePointer))
             Dim CommandStr As String
-            Dim FileStr As String
+            Dim ParamStr As String
 
             'セミコロン有ならファイル名等オプションデータが存在する事を保証
             Dim TermIndex As Integer = TempStr.IndexOf(";")
@@ -2786,9 +2786,9 @@ Public Class MainForm
 
                 'コマンド/オプション切り分け
                 CommandStr = TempStr.Remove(TermIndex)
-                FileStr = TempStr.Substring(TermIndex + 1)
+                ParamStr = TempStr.Substring(TermIndex + 1)
 
-                ' CommandStr is the text before the first semicolon and FileStr is all the rest,
+                ' CommandStr is the text before the first semicolon and ParamStr is all the rest,
                 ' which may hold further semicolons. Unknown commands are skipped.
                 Select Case CommandStr
 
@@ -2797,12 +2797,12 @@ Public Class MainForm
                         'セーブ・ロードされた時の画像復元用に保持する
                         If Not ExtraPlayFlag Then
 
-                            MainImg = FileStr
+                            MainImg = ParamStr
 
                         End If
 
                         'イメージアップデート
-                        PictureDraw.LoadPicture(MainPic, FileStr)
+                        PictureDraw.LoadPicture(MainPic, ParamStr)
 
                         '立ち絵更新
                         Call ImageCopy(MainPic, TempMainPic)
@@ -2816,12 +2816,12 @@ Public Class MainForm
                         'セーブ・ロードされた時の画像復元用に保持する
                         If Not ExtraPlayFlag Then
 
-                            FaceImg = FileStr
+                            FaceImg = ParamStr
 
                         End If
 
                         'イメージアップデート
-                        PictureDraw.LoadPicture(FacePic, FileStr)
+                        PictureDraw.LoadPicture(FacePic, ParamStr)
 
                     ' set_txt does not pause; only wait or select stops the loop. The line and its
                     ' position in the label are kept so that a save restarts here.
@@ -2836,28 +2836,28 @@ Public Class MainForm
                         End If
 
                         'ウィンドウ描画
-                        Call md_MsgWnd.DrawMsgChar(FileStr)
+                        Call md_MsgWnd.DrawMsgChar(ParamStr)
 
                     ' The same BGM already playing is left running, so moving between scenes does
                     ' not restart it. EventBGM is updated in album play too.
                     Case "play_bgm"
 
                         'すでに再生中のBGMが同じ場合再生せずに維持
-                        If ms.BGMPlaying And EventBGM = FileStr Then
+                        If ms.BGMPlaying And EventBGM = ParamStr Then
 
                             'すでに再生中のため次の行へ
                             GoTo NextLine
 
                         Else
 
-                            EventBGM = FileStr
-                            ms.BGM_Play(FileStr, True)
+                            EventBGM = ParamStr
+                            ms.BGM_Play(ParamStr, True)
 
                         End If
 
                     Case "play_voice"
 
-                        ms.Voice_Play(FileStr)
+                        ms.Voice_Play(ParamStr)
 
                     ' The save point stays on the label's last set_txt if there is one; otherwise
                     ' the wait line itself becomes the save point. SavePoint_Script is empty at
@@ -2898,17 +2898,17 @@ Public Class MainForm
 
                     Case "set_stand_img"
 
-                        DrawStandPic(FileStr)
+                        DrawStandPic(ParamStr)
 
                     Case "del_stand_img"
 
-                        DeleteStandPic(CInt(FileStr))
+                        DeleteStandPic(CInt(ParamStr))
 
                     Case "select"
                         '選択肢数
                         Dim SelectCount As Integer = 0
                         Dim FindFlag As Boolean = False
-                        Dim TempSelectStr As String = FileStr
+                        Dim TempSelectStr As String = ParamStr
 
                         ' The select line itself becomes the save point and neither pointer
                         ' advances, so loading shows the choice again. SelectEffectTimer_Tick
@@ -2947,19 +2947,19 @@ Public Class MainForm
                         ReDim SelectStr(SelectCount - 1, 2)
 
                         '選択肢抽出
-                        FileStr = FileStr.Substring(2)
+                        ParamStr = ParamStr.Substring(2)
                         ' Substring(2) and Remove strip the outer <" and >, leaving
                         ' Yes":A>,<"No":B.
-                        FileStr = FileStr.Remove(FileStr.Length - 1)
+                        ParamStr = ParamStr.Remove(ParamStr.Length - 1)
 
                         For i As Integer = 0 To SelectCount - 1
 
-                            TermIndex = FileStr.IndexOf(">,<" + """")
+                            TermIndex = ParamStr.IndexOf(">,<" + """")
                             If TermIndex > -1 Then
 
-                                TempSelectStr = FileStr.Remove(TermIndex)
+                                TempSelectStr = ParamStr.Remove(TermIndex)
 
-                                FileStr = FileStr.Substring(TermIndex + 4)
+                                ParamStr = ParamStr.Substring(TermIndex + 4)
 
                                 TermIndex = TempSelectStr.IndexOf("""" + ":")
                                 ' Each option splits at ": so Yes":A gives text Yes and label A.
@@ -2971,9 +2971,9 @@ Public Class MainForm
 
                             Else
 
-                                TermIndex = FileStr.IndexOf("""" + ":")
-                                SelectStr(i, 0) = FileStr.Remove(TermIndex)
-                                SelectStr(i, 1) = FileStr.Substring(TermIndex + 2)
+                                TermIndex = ParamStr.IndexOf("""" + ":")
+                                SelectStr(i, 0) = ParamStr.Remove(TermIndex)
+                                SelectStr(i, 1) = ParamStr.Substring(TermIndex + 2)
                                 SelectStr(i, 2) = CStr(GetExeLabelFlag(SelectStr(i, 1)))
 
                             End If
