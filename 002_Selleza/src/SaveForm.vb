@@ -43,8 +43,6 @@ Public Class SaveForm
     Private SaveStrSize() As System.Drawing.Size
     Private SaveStrPoint() As System.Drawing.Point
 
-    'Sub Methods
-
     '初期化
     Public Sub New(ByVal _sd As SaveData, ByVal _ShowMode As Short)
 
