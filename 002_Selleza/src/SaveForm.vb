@@ -57,9 +57,9 @@ Public Class SaveForm
 
         Icon = MainForm.Icon
         Select Case ShowMode
-            Case 0
+            Case LabelShowMode.Save_Mode
                 Text = "セーブ"
-            Case 1
+            Case LabelShowMode.Load_Mode
                 Text = "ロード"
         End Select
         ' The off-screen bitmap is drawn at this setting size, and SavePic stretches it to the
@@ -119,9 +119,9 @@ Public Class SaveForm
                 PressKey = True
 
                 Select Case ShowMode
-                    Case 0
+                    Case LabelShowMode.Save_Mode
                         SaveGameData()
-                    Case 1
+                    Case LabelShowMode.Load_Mode
                         LoadGameData()
                 End Select
 
@@ -384,9 +384,9 @@ Public Class SaveForm
         ' A release anywhere on the picture acts on the last highlighted slot, even if that slot
         ' was chosen with the keys.
         Select Case ShowMode
-            Case 0
+            Case LabelShowMode.Save_Mode
                 SaveGameData()
-            Case 1
+            Case LabelShowMode.Load_Mode
                 LoadGameData()
         End Select
 
