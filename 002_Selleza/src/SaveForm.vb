@@ -200,26 +200,26 @@ Public Class SaveForm
     'セーブ・ロード文字列の修正
     Private Function ModificationStr(ByVal g As System.Drawing.Graphics, ByVal fnt As System.Drawing.Font, ByVal s As String, ByVal DrawSize_Width As Integer) As String
 
-        Dim ruby As Integer
+        Dim LastCharIndex As Integer
         Dim StrSize As System.Drawing.Size
         StrSize = System.Windows.Forms.TextRenderer.MeasureText(g, s, fnt, New System.Drawing.Size(), System.Windows.Forms.TextFormatFlags.NoPrefix)
-        ruby = s.Length - 1
+        LastCharIndex = s.Length - 1
         Dim flg As Boolean = False
 
         ' Drops one trailing character at a time until the measured width fits. Once the string is
         ' down to one character, trimming stops even if it is still too wide.
         While StrSize.Width > DrawSize_Width
             flg = True
-            If ruby <= 0 Then Exit While
-            s = s.Remove(ruby)
+            If LastCharIndex <= 0 Then Exit While
+            s = s.Remove(LastCharIndex)
             StrSize = System.Windows.Forms.TextRenderer.MeasureText(g, s, fnt, New System.Drawing.Size(), System.Windows.Forms.TextFormatFlags.NoPrefix)
-            ruby = s.Length - 1
+            LastCharIndex = s.Length - 1
         End While
 
         ' Characters 4 to 17 are the date field after the "NN. " prefix. Empty-slot rows are cut
         ' without an ellipsis, while other cut rows lose one more character and get "...".
         If flg AndAlso s.Substring(4, 14) <> "--/--/-- --:--" Then
-            s = s.Remove(ruby) & "..."
+            s = s.Remove(LastCharIndex) & "..."
         End If
 
         Return s
