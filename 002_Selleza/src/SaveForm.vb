@@ -143,50 +143,50 @@ Public Class SaveForm
 
         Dim RtnStr As String = ""
         Dim sep As Integer
-        Dim ParseStr1, ParseStr2 As String
+        Dim CommandStr, ArgStr As String
 
         ' The saved script line must contain ';' to split into command and arguments. Any command
         ' other than set_txt or select yields an empty summary.
         sep = sd.SavePoint_Script(SaveNo).IndexOf(";")
 
-        ParseStr1 = sd.SavePoint_Script(SaveNo).Remove(sep)
-        ParseStr2 = sd.SavePoint_Script(SaveNo).Substring(sep + 1)
+        CommandStr = sd.SavePoint_Script(SaveNo).Remove(sep)
+        ArgStr = sd.SavePoint_Script(SaveNo).Substring(sep + 1)
 
         Dim flg As Boolean = False
 
-        Select Case ParseStr1
+        Select Case CommandStr
             Case "set_txt"
                 Dim Str As String
                 While flg = False
                     ' Removes every "<br>" (4 characters) so the summary fits on one line.
-                    sep = ParseStr2.IndexOf("<br>")
+                    sep = ArgStr.IndexOf("<br>")
                     If sep > -1 Then
-                        Str = ParseStr2.Remove(sep)
-                        ParseStr2 = Str & ParseStr2.Substring(sep + 4)
+                        Str = ArgStr.Remove(sep)
+                        ArgStr = Str & ArgStr.Substring(sep + 4)
                     Else
                         flg = True
                     End If
                 End While
 
-                RtnStr = ParseStr2
+                RtnStr = ArgStr
 
             Case "select"
                 Dim Str As String
-                ParseStr2 = ParseStr2.Substring(2)
-                ParseStr2 = ParseStr2.Remove(ParseStr2.Length - 1)
+                ArgStr = ArgStr.Substring(2)
+                ArgStr = ArgStr.Remove(ArgStr.Length - 1)
 
                 While flg = False
-                    sep = ParseStr2.IndexOf(">,<""")
+                    sep = ArgStr.IndexOf(">,<""")
                     If sep > -1 Then
-                        Str = ParseStr2.Remove(sep)
-                        ParseStr2 = ParseStr2.Substring(sep + 4)
+                        Str = ArgStr.Remove(sep)
+                        ArgStr = ArgStr.Substring(sep + 4)
 
                         sep = Str.IndexOf(""":")
 
                         RtnStr &= Str.Remove(sep) & "　"
                     Else
-                        sep = ParseStr2.IndexOf(""":")
-                        RtnStr &= ParseStr2.Remove(sep)
+                        sep = ArgStr.IndexOf(""":")
+                        RtnStr &= ArgStr.Remove(sep)
                         flg = True
                     End If
                 End While
