@@ -156,13 +156,11 @@ Public Class SaveForm
 
         Select Case CommandStr
             Case "set_txt"
-                Dim Str As String
                 While flg = False
                     ' Removes every "<br>" (4 characters) so the summary fits on one line.
                     sep = ArgStr.IndexOf("<br>")
                     If sep > -1 Then
-                        Str = ArgStr.Remove(sep)
-                        ArgStr = Str & ArgStr.Substring(sep + 4)
+                        ArgStr = ArgStr.Remove(sep) & ArgStr.Substring(sep + 4)
                     Else
                         flg = True
                     End If
