@@ -476,7 +476,7 @@ Public Class SaveForm
         ' after both restart values are set.
         If sd.SavePoint_DateTime(Me._SaveNo) <> "--/--/-- --:--" Then
 
-            Dim tmpLineNo, HitLineNo, i, j As Integer
+            Dim LabelLineCount, HitLineNo, i, j As Integer
             Dim HitFlg As Boolean
 
             With MainForm
@@ -495,17 +495,17 @@ Public Class SaveForm
                     ' the label at index 10 and its end tag at 15, the loop stops at j = 15 with
                     ' 5, and the decrement leaves 4. If there is no end tag, the count runs to the
                     ' end of the list.
-                    tmpLineNo = 0
+                    LabelLineCount = 0
                     For j = HitLineNo + 1 To .ExeEventScript.Items.Count - 1
-                        tmpLineNo = tmpLineNo + 1
+                        LabelLineCount = LabelLineCount + 1
                         If "</label " & sd.SavePoint_ExeLabelName(Me._SaveNo) & ">" = CStr(.ExeEventScript.Items(j)) Then
-                            tmpLineNo = tmpLineNo - 1
+                            LabelLineCount = LabelLineCount - 1
                             Exit For
                         End If
                     Next
 
                     'セーブ時のラベル内の行数とロード時のラベル内の行数を比較
-                    If sd.SavePoint_LineNo(Me._SaveNo) < tmpLineNo Then
+                    If sd.SavePoint_LineNo(Me._SaveNo) < LabelLineCount Then
 
                         'ロードのためにセーブポイント時のサイズがあるかどうか
                         i = HitLineNo + sd.SavePoint_LineNo(Me._SaveNo)
@@ -538,7 +538,7 @@ Public Class SaveForm
                                 End If
                             Next
 
-                            For l = i + 1 To HitLineNo + tmpLineNo - 1
+                            For l = i + 1 To HitLineNo + LabelLineCount - 1
                                 BottomSep = BottomSep + 1
                                 If sd.SavePoint_Script(Me._SaveNo) = CStr(.ExeEventScript.Items(l)) Then
                                     BottomFlg = True
