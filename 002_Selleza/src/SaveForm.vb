@@ -396,10 +396,8 @@ Public Class SaveForm
         ' Overwriting an occupied slot needs confirmation, and answering No leaves the slot
         ' untouched.
         If sd.SavePoint_DateTime(Me._SaveNo) <> "--/--/-- --:--" Then
-            Dim DlgResult As DialogResult
-            DlgResult = MessageBox.Show("上書きしますか？", _
-                "インフォメーション", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-            If DlgResult = Windows.Forms.DialogResult.Yes Then
+            If MessageBox.Show("上書きしますか？", _
+                "インフォメーション", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 Saving()
             End If
         Else
