@@ -427,10 +427,8 @@ Public Class SaveForm
 
             ' New arrays of the same length are filled element by element, so the slot holds its
             ' own arrays rather than MainForm's.
-            Dim LabelName(.AdminLabelName.Length - 1) As String
-            Dim LabelFlag(.AdminLabelFlag.Length - 1) As Boolean
-            sd.SavePoint_AdminLabelName(Me._SaveNo) = LabelName
-            sd.SavePoint_AdminLabelFlag(Me._SaveNo) = LabelFlag
+            sd.SavePoint_AdminLabelName(Me._SaveNo) = New String(.AdminLabelName.Length - 1) {}
+            sd.SavePoint_AdminLabelFlag(Me._SaveNo) = New Boolean(.AdminLabelFlag.Length - 1) {}
             For i As Integer = 0 To sd.SavePoint_AdminLabelName(Me._SaveNo).Length - 1
                 sd.SavePoint_AdminLabelName(Me._SaveNo)(i) = .AdminLabelName(i)
                 sd.SavePoint_AdminLabelFlag(Me._SaveNo)(i) = .AdminLabelFlag(i)
