@@ -34,9 +34,9 @@ Public Class OptionForm
         '画面設定
         Select Case us.ScreenMode
             ' Any other ScreenMode leaves both buttons unchecked, and closing then saves 1.
-            Case 0
+            Case ScreenMode.FixedMode
                 WndMode.Checked = True
-            Case 1
+            Case ScreenMode.FullScreenMode
                 FullScMode.Checked = True
         End Select
 
@@ -61,9 +61,9 @@ Public Class OptionForm
     ''' </summary>
     Private Sub OptionForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If WndMode.Checked = True Then
-            us.ScreenMode = 0
+            us.ScreenMode = ScreenMode.FixedMode
         Else
-            us.ScreenMode = 1
+            us.ScreenMode = ScreenMode.FullScreenMode
         End If
 
         FormResize()
