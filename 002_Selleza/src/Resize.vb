@@ -67,7 +67,7 @@ Public Class Resize
 
         With MainForm
 
-            '[1]ピクチャー・ボックスのリサイズと位置設定
+            'ピクチャー・ボックスのリサイズと位置設定
             Call SetPictureBoxProperty(.PRPic, .TittlePic.Width, .TittlePic.Height, .TittlePic.Left, .TittlePic.Top)
             Call SetPictureBoxProperty(.TempTittleBtnPic, .TittlePic.Width, .TittlePic.Height, .TittlePic.Left, .TittlePic.Top)
 
