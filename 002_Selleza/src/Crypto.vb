@@ -7,7 +7,7 @@ Public Class Crypto
     Public Shared Sub Encryption(ByVal fileName As String, ByVal key As String)
 
         'バイト型の配列用意
-        Dim plainTimeBytes() As Byte
+        Dim plainBytes() As Byte
 
         '変数fsとtsdeclare
         Dim fs As System.IO.FileStream
@@ -15,8 +15,8 @@ Public Class Crypto
 
         '読み込み変数
         fs = New FileStream(MainForm.TempFolderPath & "\" & fileName, FileMode.Open, FileAccess.Read)
-        ReDim plainTimeBytes(fs.Length - 1)
-        fs.Read(plainTimeBytes, 0, plainTimeBytes.Length)
+        ReDim plainBytes(fs.Length - 1)
+        fs.Read(plainBytes, 0, plainBytes.Length)
         fs.Close()
 
         'RijndeaelManagedオブジェクト作成
@@ -34,7 +34,7 @@ Public Class Crypto
 
         ts = New CryptoStream(fs, encryptor, CryptoStreamMode.Write)
 
-        ts.Write(plainTimeBytes, 0, plainTimeBytes.Length)
+        ts.Write(plainBytes, 0, plainBytes.Length)
         ts.Close()
         fs.Close()
 
@@ -43,7 +43,7 @@ Public Class Crypto
     Public Shared Sub Decryption(ByVal decFolderPath As String, ByVal fileName As String, ByVal key As String)
 
         'バイト型の配列用意
-        Dim plainTimeBytes() As Byte
+        Dim plainBytes() As Byte
 
         Dim rijndael As New RijndaelManaged()
         Dim tmpKeyBytes As Byte() = System.Text.Encoding.UTF8.GetBytes(key)
@@ -64,14 +64,14 @@ Public Class Crypto
 
                     Dim readLen As Integer
 
-                    ReDim plainTimeBytes(255)
+                    ReDim plainBytes(255)
 
                     Do
 
-                        readLen = cs.Read(plainTimeBytes, 0, plainTimeBytes.Length)
+                        readLen = cs.Read(plainBytes, 0, plainBytes.Length)
 
                         If readLen > 0 Then
-                            fsout.Write(plainTimeBytes, 0, readLen)
+                            fsout.Write(plainBytes, 0, readLen)
                         End If
 
                     Loop While readLen > 0
