@@ -50,27 +50,27 @@ Partial Public Class MciSound
         ElseIf ErrFileName = FileName Then
 
             Dim pos As Integer
-            Dim filename0 As String
-            Dim filename1 As String
+            Dim baseName As String
+            Dim extension As String
 
-            ' The name must contain a dot here. For "theme.mp3", filename0 is "theme", filename1
+            ' The name must contain a dot here. For "theme.mp3", baseName is "theme", extension
             ' is ".mp3", and the copy played is "theme_.mp3", which leaves the undeleted file
             ' alone.
             pos = FileName.LastIndexOf(".")
-            filename0 = FileName.Remove(pos)
-            filename1 = FileName.Substring(pos)
+            baseName = FileName.Remove(pos)
+            extension = FileName.Substring(pos)
 
             If My.Computer.FileSystem.FileExists( _
-               MainForm.BGMTempFolderPath & "\" & filename0 & "_" & _
-               filename1) = False Then
+               MainForm.BGMTempFolderPath & "\" & baseName & "_" & _
+               extension) = False Then
 
                 Decryption(MainForm.DataFolderPath & "\BGM", FileName, MainForm.CryptoKey)
 
                 My.Computer.FileSystem.MoveFile(MainForm.TempFolderPath & "\" & FileName, _
-                MainForm.BGMTempFolderPath & "\" & filename0 & "_" & filename1, True)
+                MainForm.BGMTempFolderPath & "\" & baseName & "_" & extension, True)
             End If
 
-            FileName = filename0 & "_" & filename1
+            FileName = baseName & "_" & extension
         Else
 
             ' Reuses a copy left from earlier playback, since Stop keeps mp3 copies while
@@ -210,24 +210,24 @@ Partial Public Class MciSound
         ElseIf ErrFileName = FileName Then
 
             Dim pos As Integer
-            Dim filename0 As String
-            Dim filename1 As String
+            Dim baseName As String
+            Dim extension As String
 
             pos = FileName.LastIndexOf(".")
-            filename0 = FileName.Remove(pos)
-            filename1 = FileName.Substring(pos)
+            baseName = FileName.Remove(pos)
+            extension = FileName.Substring(pos)
 
             If My.Computer.FileSystem.FileExists( _
-               MainForm.VoiceTempFolderPath & "\" & filename0 & "_" & _
-               filename1) = False Then
+               MainForm.VoiceTempFolderPath & "\" & baseName & "_" & _
+               extension) = False Then
 
                 Decryption(MainForm.DataFolderPath & "\Voice", FileName, MainForm.CryptoKey)
 
                 My.Computer.FileSystem.MoveFile(MainForm.TempFolderPath & "\" & FileName, _
-                MainForm.VoiceTempFolderPath & "\" & filename0 & "_" & filename1, True)
+                MainForm.VoiceTempFolderPath & "\" & baseName & "_" & extension, True)
             End If
 
-            FileName = filename0 & "_" & filename1
+            FileName = baseName & "_" & extension
         Else
             If My.Computer.FileSystem.FileExists( _
                   MainForm.VoiceTempFolderPath & "\" & FileName) = False Then
