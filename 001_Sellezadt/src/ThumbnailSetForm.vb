@@ -199,14 +199,14 @@ Public Class ThumbnailSetForm
 
                 If MainForm.ActivationFlag = False Then
                     'スクリプトの読み込み設定がfalseの場合
-                    Dim ScriptPhoneme As String = temp.Remove(ScriptStartIndex)
-                    Dim DelSI As Integer = ScriptPhoneme.IndexOf("//")
+                    Dim ScriptEntry As String = temp.Remove(ScriptStartIndex)
+                    Dim SepIndex As Integer = ScriptEntry.IndexOf("//")
                     ' Each entry must contain "//"; the part before it names the command.
-                    Dim Phoneme As String = ScriptPhoneme.Remove(DelSI)
+                    Dim CommandWord As String = ScriptEntry.Remove(SepIndex)
 
                     ' When ActivationFlag is False, voice lines are left out of the list, so they
                     ' are not counted here either.
-                    If Phoneme = "【音声再生】" Then
+                    If CommandWord = "【音声再生】" Then
                         count -= 1
                     End If
                 End If
@@ -275,29 +275,29 @@ Public Class ThumbnailSetForm
         While Not BlockCommentFlag
             ScriptStartIndex = temp.IndexOf("$$")
             If ScriptStartIndex > -1 Then
-                Dim ScriptPhoneme As String = temp.Remove(ScriptStartIndex)
-                Dim DelSI As Integer = ScriptPhoneme.IndexOf("//")
-                Dim Phoneme As String = ScriptPhoneme.Remove(DelSI)
+                Dim ScriptEntry As String = temp.Remove(ScriptStartIndex)
+                Dim SepIndex As Integer = ScriptEntry.IndexOf("//")
+                Dim CommandWord As String = ScriptEntry.Remove(SepIndex)
 
                 ' These four commands are shown in full, arguments and all.
-                If Phoneme = "【クリック待ち】" Or Phoneme = "【テキスト表示】" Or Phoneme = "【選択肢表示】" Or Phoneme = "【処理停止 ※おまけ用】" Then
+                If CommandWord = "【クリック待ち】" Or CommandWord = "【テキスト表示】" Or CommandWord = "【選択肢表示】" Or CommandWord = "【処理停止 ※おまけ用】" Then
                     'これらのスクリプトはそのまま読み込む
-                    Thumbnail_ScriptList.Items.Add(ScriptPhoneme)
+                    Thumbnail_ScriptList.Items.Add(ScriptEntry)
                 Else
-                    If Phoneme = "【音声再生】" Then
+                    If CommandWord = "【音声再生】" Then
                         '実行設定がfalseの場合、音声再生を除外
                         If MainForm.ActivationFlag Then
-                            ScriptPhoneme = Phoneme & "//" & GetFileName(ScriptPhoneme.Substring(DelSI + 2))
-                            Thumbnail_ScriptList.Items.Add(ScriptPhoneme)
+                            ScriptEntry = CommandWord & "//" & GetFileName(ScriptEntry.Substring(SepIndex + 2))
+                            Thumbnail_ScriptList.Items.Add(ScriptEntry)
                         End If
-                    ElseIf Phoneme = "【立ち絵表示】" Then
+                    ElseIf CommandWord = "【立ち絵表示】" Then
                         ' The arguments are "path,position". For example, "【立ち絵表示】//img\a.png,1"
                         ' is shown as "【立ち絵表示】//a.png,左". A position other than 0, 1 or 2 gets no
                         ' suffix.
-                        ScriptPhoneme = ScriptPhoneme.Substring(DelSI + 2)
+                        ScriptEntry = ScriptEntry.Substring(SepIndex + 2)
                         Dim ScriptArg As String = ""
-                        Dim DelSIb As Integer = ScriptPhoneme.LastIndexOf(",")
-                        Dim ImagePos As String = ScriptPhoneme.Substring(DelSIb + 1)
+                        Dim CommaIndex As Integer = ScriptEntry.LastIndexOf(",")
+                        Dim ImagePos As String = ScriptEntry.Substring(CommaIndex + 1)
                         If ImagePos = "0" Then
                             ScriptArg = ",中央"
                         ElseIf ImagePos = "1" Then
@@ -305,26 +305,26 @@ Public Class ThumbnailSetForm
                         ElseIf ImagePos = "2" Then
                             ScriptArg = ",右"
                         End If
-                        If DelSIb > -1 Then ScriptPhoneme = ScriptPhoneme.Remove(DelSIb)
-                        ScriptPhoneme = Phoneme & "//" & GetFileName(ScriptPhoneme) & ScriptArg
-                        Thumbnail_ScriptList.Items.Add(ScriptPhoneme)
-                    ElseIf Phoneme = "【立ち絵削除】" Then
+                        If CommaIndex > -1 Then ScriptEntry = ScriptEntry.Remove(CommaIndex)
+                        ScriptEntry = CommandWord & "//" & GetFileName(ScriptEntry) & ScriptArg
+                        Thumbnail_ScriptList.Items.Add(ScriptEntry)
+                    ElseIf CommandWord = "【立ち絵削除】" Then
                         ' A position other than 0, 1 or 2 is shown as written, so the row still
                         ' counts as a line.
-                        Dim ImagePos As String = ScriptPhoneme.Substring(DelSI + 2)
+                        Dim ImagePos As String = ScriptEntry.Substring(SepIndex + 2)
                         If ImagePos = "0" Then
-                            Thumbnail_ScriptList.Items.Add(Phoneme + "//中央")
+                            Thumbnail_ScriptList.Items.Add(CommandWord + "//中央")
                         ElseIf ImagePos = "1" Then
-                            Thumbnail_ScriptList.Items.Add(Phoneme + "//左")
+                            Thumbnail_ScriptList.Items.Add(CommandWord + "//左")
                         ElseIf ImagePos = "2" Then
-                            Thumbnail_ScriptList.Items.Add(Phoneme + "//右")
+                            Thumbnail_ScriptList.Items.Add(CommandWord + "//右")
                         Else
-                            Thumbnail_ScriptList.Items.Add(ScriptPhoneme)
+                            Thumbnail_ScriptList.Items.Add(ScriptEntry)
                         End If
                     Else
-                        ScriptPhoneme = ScriptPhoneme.Substring(DelSI + 2)
-                        ScriptPhoneme = Phoneme & "//" & GetFileName(ScriptPhoneme)
-                        Thumbnail_ScriptList.Items.Add(ScriptPhoneme)
+                        ScriptEntry = ScriptEntry.Substring(SepIndex + 2)
+                        ScriptEntry = CommandWord & "//" & GetFileName(ScriptEntry)
+                        Thumbnail_ScriptList.Items.Add(ScriptEntry)
                     End If
                 End If
 
