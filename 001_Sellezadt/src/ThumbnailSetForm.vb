@@ -170,7 +170,7 @@ Public Class ThumbnailSetForm
     ''' names already found in the label list.
     ''' </summary>
     Private Function GetLabeLineCount(ByVal LabelName As String) As Integer
-        Dim BlockCommentFlag As Boolean
+        Dim EndFlag As Boolean
         Dim LabelStartScript As String  'ラベルの開始スクリプト
         Dim LabelEndScript As String    'ラベルの終了スクリプト
         Dim ScriptStartIndex As Integer
@@ -180,7 +180,7 @@ Public Class ThumbnailSetForm
 
         'Label内のスクリプト行数を抽出
         temp = ps.EventScript
-        BlockCommentFlag = False
+        EndFlag = False
         count = 0
 
         ' Both tags must appear with their "$$". The label body is the text between them.
@@ -192,7 +192,7 @@ Public Class ThumbnailSetForm
         ScriptEndIndex = temp.IndexOf(LabelEndScript)
         temp = temp.Remove(ScriptEndIndex)
 
-        While Not BlockCommentFlag
+        While Not EndFlag
             ScriptStartIndex = temp.IndexOf("$$")
             If ScriptStartIndex > -1 Then
                 count += 1
@@ -213,7 +213,7 @@ Public Class ThumbnailSetForm
 
                 temp = temp.Substring(ScriptStartIndex + 2)
             Else
-                BlockCommentFlag = True
+                EndFlag = True
             End If
         End While
 
@@ -253,7 +253,7 @@ Public Class ThumbnailSetForm
     ''' GetLabeLineCount.
     ''' </summary>
     Private Sub LoadScriptLine(ByVal LabelName As String)
-        Dim BlockCommentFlag As Boolean
+        Dim EndFlag As Boolean
         Dim LabelStartScript As String  'ラベルの開始スクリプト
         Dim LabelEndScript As String    'ラベルの終了スクリプト
         Dim ScriptStartIndex As Integer
@@ -262,7 +262,7 @@ Public Class ThumbnailSetForm
 
         temp = ps.EventScript
 
-        BlockCommentFlag = False
+        EndFlag = False
 
         LabelStartScript = "<label " & LabelName & ">$$"
         LabelEndScript = "</label " & LabelName & ">$$"
@@ -272,7 +272,7 @@ Public Class ThumbnailSetForm
         ScriptEndIndex = temp.IndexOf(LabelEndScript)
         temp = temp.Remove(ScriptEndIndex)
 
-        While Not BlockCommentFlag
+        While Not EndFlag
             ScriptStartIndex = temp.IndexOf("$$")
             If ScriptStartIndex > -1 Then
                 Dim ScriptEntry As String = temp.Remove(ScriptStartIndex)
@@ -330,7 +330,7 @@ Public Class ThumbnailSetForm
 
                 temp = temp.Substring(ScriptStartIndex + 2)
             Else
-                BlockCommentFlag = True
+                EndFlag = True
             End If
         End While
     End Sub
