@@ -345,18 +345,17 @@ Public Class ThumbnailSetForm
             ' gives "a.png,true".
             If TransparentInfoDel Then
                 'TransParentInfoを削除してTempStringに格納
-                Dim TrSI As Integer = FilePath.LastIndexOf(",true")
-                If TrSI > -1 Then
-                    TempString = FilePath.Remove(TrSI)
+                Dim TransparentInfoIndex As Integer = FilePath.LastIndexOf(",true")
+                If TransparentInfoIndex > -1 Then
+                    TempString = FilePath.Remove(TransparentInfoIndex)
                 Else
                     TempString = FilePath
                 End If
             Else
                 TempString = FilePath
             End If
-            Dim si As Integer = TempString.LastIndexOfAny("\/".ToCharArray())
-            Dim Stemp As String = TempString.Substring(si + 1)
-            Return Stemp
+            Dim SlashIndex As Integer = TempString.LastIndexOfAny("\/".ToCharArray())
+            Return TempString.Substring(SlashIndex + 1)
         End If
 
         Return FilePath
