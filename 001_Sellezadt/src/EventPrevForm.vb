@@ -65,7 +65,7 @@ Public Class EventPrevForm
     Private Sub EventPrevForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim ListCount As Integer
         Dim TempScript As String, ModifyFlag As Boolean
-        Dim StrLength As Integer
+        Dim FoundIndex As Integer
 
         '初期化
         If ps.GameTittle <> "" Then
@@ -129,12 +129,12 @@ Public Class EventPrevForm
         Do Until ModifyFlag = True
             ' Only text followed by $$ becomes a list line. Anything after the last $$ is not
             ' added.
-            StrLength = TempScript.IndexOf("$$")
+            FoundIndex = TempScript.IndexOf("$$")
 
-            If StrLength > -1 Then
-                ExeEventScript.Items.Add(TempScript.Remove(StrLength))
-                TempScript = TempScript.Substring(StrLength + 2)
-            ElseIf StrLength = -1 Then
+            If FoundIndex > -1 Then
+                ExeEventScript.Items.Add(TempScript.Remove(FoundIndex))
+                TempScript = TempScript.Substring(FoundIndex + 2)
+            ElseIf FoundIndex = -1 Then
                 ModifyFlag = True
             End If
         Loop
@@ -314,18 +314,18 @@ Public Class EventPrevForm
     Private Sub ScriptProcessing()
         Dim tempstr As String
         Dim modestr As String
-        Dim StrLength As Integer
+        Dim FoundIndex As Integer
         ' Runs lines from LinePointer until a click wait, a choice, a stop command, a line without
         ' // or the end of the list. The text before // selects the command and the text after it
         ' is the argument.
         Do Until LinePointer > ExeEventScript.Items.Count - 1
 
             tempstr = ExeEventScript.Items(LinePointer)
-            StrLength = tempstr.IndexOf("//")
+            FoundIndex = tempstr.IndexOf("//")
 
-            If StrLength > -1 Then
-                modestr = tempstr.Remove(StrLength)
-                tempstr = tempstr.Substring(StrLength + 2)
+            If FoundIndex > -1 Then
+                modestr = tempstr.Remove(FoundIndex)
+                tempstr = tempstr.Substring(FoundIndex + 2)
                 '==================================================================
                 ' 【グラフィック表示】
                 '  フォーマット
@@ -388,8 +388,8 @@ Public Class EventPrevForm
                     ' // and ends the preview.
                     LinePointer += 1
                     If LinePointer > ExeEventScript.Items.Count - 1 Then Exit Do
-                    StrLength = CStr(ExeEventScript.Items(LinePointer)).IndexOf("</label ")
-                    If StrLength = 0 Then
+                    FoundIndex = CStr(ExeEventScript.Items(LinePointer)).IndexOf("</label ")
+                    If FoundIndex = 0 Then
                         WaitToExitFlag = True
                         Exit Do
                     Else
