@@ -425,7 +425,7 @@ Public Class EventPrevForm
 
                     Dim SelectCount As Integer = 0
                     Dim ModifyFlag As Boolean = False
-                    Dim ModeStr2 As String = tempstr, IndexNo As Integer
+                    Dim ChoiceStr As String = tempstr, IndexNo As Integer
 
                     'まず選択肢の数を取得する
                     Do Until ModifyFlag = True
@@ -433,11 +433,11 @@ Public Class EventPrevForm
                         ' Counts choices as separators plus one. For example, <"A":l1>,<"B":l2>
                         ' holds one >,<" separator, so it has 2 choices. An argument with no
                         ' separator still gives 1 choice.
-                        IndexNo = ModeStr2.IndexOf(">,<""")
+                        IndexNo = ChoiceStr.IndexOf(">,<""")
                         If IndexNo > -1 Then
 
                             SelectCount += 1
-                            ModeStr2 = ModeStr2.Substring(IndexNo + 4)
+                            ChoiceStr = ChoiceStr.Substring(IndexNo + 4)
 
                         Else
 
@@ -462,12 +462,12 @@ Public Class EventPrevForm
 
                         If IndexNo > -1 Then
 
-                            ModeStr2 = tempstr.Remove(IndexNo)
+                            ChoiceStr = tempstr.Remove(IndexNo)
                             tempstr = tempstr.Substring(IndexNo + 4)
 
-                            IndexNo = ModeStr2.IndexOf(""":")
-                            SelectStr(i, 0) = ModeStr2.Remove(IndexNo)
-                            SelectStr(i, 1) = ModeStr2.Substring(IndexNo + 2)
+                            IndexNo = ChoiceStr.IndexOf(""":")
+                            SelectStr(i, 0) = ChoiceStr.Remove(IndexNo)
+                            SelectStr(i, 1) = ChoiceStr.Substring(IndexNo + 2)
 
                         Else
 
