@@ -537,11 +537,11 @@ Public Class EventPrevForm
     Private Sub DrawStandPic(ByVal FilePath As String)
         ' The position number is taken after the last comma, so the file part may itself contain
         ' commas. 0 is center, 1 is left and 2 is right, matching the order of the StandPic array.
-        Dim DrawLoc As Integer = FilePath.LastIndexOf(",")
+        Dim CommaIndex As Integer = FilePath.LastIndexOf(",")
 
-        If DrawLoc > -1 Then
-            Dim StandLoc As Integer = CInt(FilePath.Substring(DrawLoc + 1))
-            FilePath = FilePath.Remove(DrawLoc)
+        If CommaIndex > -1 Then
+            Dim StandLoc As Integer = CInt(FilePath.Substring(CommaIndex + 1))
+            FilePath = FilePath.Remove(CommaIndex)
 
             'ピクチャボックスのプレビュー
             If StandPicFlag(StandLoc) = False Then
