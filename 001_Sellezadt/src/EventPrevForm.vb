@@ -160,8 +160,8 @@ Public Class EventPrevForm
         ms = New MciSound(ps)
 
         'イベントの開始場所の探知
-        Dim ExeLabelFlag As Boolean = False
-        ' Execution starts on the line after <label name>. ExeLabelFlag is set only when the last
+        Dim LabelMissingFlag As Boolean = False
+        ' Execution starts on the line after <label name>. LabelMissingFlag is set only when the last
         ' line is reached with no match.
         For ListCount = 0 To ExeEventScript.Items.Count - 1
             If "<label " & ExeLabelName & ">" = CStr(ExeEventScript.Items(ListCount)) Then
@@ -169,7 +169,7 @@ Public Class EventPrevForm
                 Exit For
             End If
             If ListCount = ExeEventScript.Items.Count - 1 Then
-                ExeLabelFlag = True
+                LabelMissingFlag = True
             End If
         Next
 
@@ -179,7 +179,7 @@ Public Class EventPrevForm
             LinePointer += MF.ScriptList.SelectedIndex
         End If
 
-        If ExeLabelFlag = False Then
+        If LabelMissingFlag = False Then
             ScriptProcessing()
         Else
             MessageBox.Show("ラベル（" & ExeLabelName & ") が存在しないため、イベントを実行出来ません", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
