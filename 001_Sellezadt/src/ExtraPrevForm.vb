@@ -201,34 +201,34 @@ Public Class ExtraPrevForm
             Exit Sub
         End If
         PressKey = True
-        Dim xflg As Boolean = False, st_inx As Integer, ed_inx As Integer
+        Dim FoundFlg As Boolean = False, FirstIndex As Integer, LastIndex As Integer
         ' Finds the run of thumbnails whose page is SelectPageIndex. This assumes one page's
-        ' thumbnails are contiguous. With {0,0,1,1,1} and page 1, st_inx is 2, ed_inx is 4 and
+        ' thumbnails are contiguous. With {0,0,1,1,1} and page 1, FirstIndex is 2, LastIndex is 4 and
         ' ItemCount is 3.
         For i As Integer = 0 To ThumbnailAddPageIndex.Length - 1
             If ThumbnailAddPageIndex(i) = SelectPageIndex Then
-                If xflg = False Then
-                    st_inx = i
-                    ed_inx = i
-                    xflg = True
+                If FoundFlg = False Then
+                    FirstIndex = i
+                    LastIndex = i
+                    FoundFlg = True
                 Else
-                    ed_inx = i
+                    LastIndex = i
                 End If
             Else
-                If xflg = True Then Exit For
+                If FoundFlg = True Then Exit For
             End If
         Next
         ' If no thumbnail is on the page, both indexes stay 0, ItemCount is 1 and the arrow keys
         ' do nothing.
-        Dim ItemCount As Integer = ed_inx - st_inx + 1
+        Dim ItemCount As Integer = LastIndex - FirstIndex + 1
         If e.KeyCode = Keys.Right Or e.KeyCode = Keys.Down Then
             If ItemCount > 1 Then
                 ' Past the last thumbnail on the page, the selection wraps to the first one, and
                 ' the other direction wraps the same way.
-                If SelectThumbnailIndex + 1 <= ed_inx Then
+                If SelectThumbnailIndex + 1 <= LastIndex Then
                     SelectThumbnailIndex += 1
                 Else
-                    SelectThumbnailIndex = st_inx
+                    SelectThumbnailIndex = FirstIndex
                 End If
                 ThumbnailChange()
                 ' Moves the mouse pointer to the centre of the new selection.
@@ -236,10 +236,10 @@ Public Class ExtraPrevForm
             End If
         ElseIf e.KeyCode = Keys.Left Or e.KeyCode = Keys.Up Then
             If ItemCount > 1 Then
-                If SelectThumbnailIndex - 1 >= st_inx Then
+                If SelectThumbnailIndex - 1 >= FirstIndex Then
                     SelectThumbnailIndex -= 1
                 Else
-                    SelectThumbnailIndex = ed_inx
+                    SelectThumbnailIndex = LastIndex
                 End If
                 ThumbnailChange()
                 Cursor.Position = ThumbnailPic(SelectThumbnailIndex).PointToScreen(New Point(ThumbnailPic(SelectThumbnailIndex).Width / 2, ThumbnailPic(SelectThumbnailIndex).Height / 2))
