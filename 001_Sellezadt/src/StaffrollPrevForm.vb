@@ -126,14 +126,12 @@ Public Class StaffrollPrevForm
     Private Function LineFeedConv(ByVal MsgLine As String) As String
         Dim flag As Boolean = False
         Dim Pointer As Integer
-        Dim TempLine As String
 
         ' Each pass replaces one "<br>" with CrLf, so "A<br>B" becomes "A", CrLf, "B".
         While Not flag
             Pointer = MsgLine.IndexOf("<br>")
             If Pointer > -1 Then
-                TempLine = MsgLine.Remove(Pointer)
-                MsgLine = TempLine + ControlChars.CrLf + MsgLine.Substring(Pointer + 4)
+                MsgLine = MsgLine.Remove(Pointer) + ControlChars.CrLf + MsgLine.Substring(Pointer + 4)
             ElseIf Pointer = -1 Then
                 flag = True
             End If
