@@ -212,7 +212,7 @@ Public Class StaffrollPrevForm
 
     '縁取り用テキストメソッド
     Private Sub DrawString()
-        Dim sf As Graphics
+        Dim g As Graphics
         Dim Main As PictureBox
         Dim myPath As GraphicsPath
         Dim myRectF As RectangleF
@@ -222,7 +222,7 @@ Public Class StaffrollPrevForm
         Main.Refresh()
         If Main.Image IsNot Nothing Then Main.Image.Dispose()
         Main.Image = New Bitmap(Main.Width, Main.Height)
-        sf = Graphics.FromImage(Main.Image)
+        g = Graphics.FromImage(Main.Image)
 
         '描画方式 0:エフェクト,1:白黒
         If ps.StaffrollMode = 0 Then
@@ -240,19 +240,19 @@ Public Class StaffrollPrevForm
                 New Point(0, 0), _
                 StringFormat.GenericDefault)
             'テキストを塗り潰す
-            sf.FillPath(Brushes.White, myPath)
+            g.FillPath(Brushes.White, myPath)
             '縁取り
-            sf.DrawPath(Pens.DarkSlateGray, myPath)
+            g.DrawPath(Pens.DarkSlateGray, myPath)
             myPath.Dispose()
             myFamily.Dispose()
         Else
             '描画範囲を指定
             myRectF = New RectangleF(0, 0, Main.Width, Main.Height)
             '背景をもとの画像で塗り潰す
-            sf.FillRectangle(Brushes.Transparent, myRectF)
+            g.FillRectangle(Brushes.Transparent, myRectF)
             '文字描画
             Dim myFont As New Font("ＭＳ ゴシック", CInt(14 * Me.Ratio), FontStyle.Bold)
-            sf.DrawString(LineFeedConv(Me.StaffRollMsg(Me.MsgPointer)), _
+            g.DrawString(LineFeedConv(Me.StaffRollMsg(Me.MsgPointer)), _
                             myFont, _
                             Brushes.White, _
                             myRectF)
@@ -261,7 +261,7 @@ Public Class StaffrollPrevForm
         End If
 
         ' The Graphics is released; the bitmap stays as StaffRollPic.Image until the next page.
-        sf.Dispose()
+        g.Dispose()
         Main = Nothing
     End Sub
 End Class
