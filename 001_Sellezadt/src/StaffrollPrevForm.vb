@@ -101,25 +101,25 @@ Public Class StaffrollPrevForm
     '事前にMsgを配列に格納しなければならない】
     Private Function MsgPreservation(ByVal MsgLine As String, ByRef TempArray() As String) As Integer
         Dim flag As Boolean = False
-        Dim MsgPointer As Integer = 0
+        Dim PageIndex As Integer = 0
         Dim Pointer As Integer
 
         ' Returns the last index, not the count. "A<p>B<p>C" gives three pages and returns 2; an
         ' empty string gives one empty page and returns 0.
-        ReDim TempArray(MsgPointer)
+        ReDim TempArray(PageIndex)
         While Not flag
             Pointer = MsgLine.IndexOf("<p>")
             If Pointer > -1 Then
-                TempArray(MsgPointer) = MsgLine.Remove(Pointer)
+                TempArray(PageIndex) = MsgLine.Remove(Pointer)
                 MsgLine = MsgLine.Substring(Pointer + 3)
-                MsgPointer += 1
-                ReDim Preserve TempArray(MsgPointer)
+                PageIndex += 1
+                ReDim Preserve TempArray(PageIndex)
             ElseIf Pointer = -1 Then
-                TempArray(MsgPointer) = MsgLine
+                TempArray(PageIndex) = MsgLine
                 flag = True
             End If
         End While
-        Return MsgPointer
+        Return PageIndex
     End Function
 
     '該当箇所を改行コードに展開する
