@@ -242,7 +242,7 @@ Public Class ImageSetForm
         ' This returns True on failure. The image is drawn at its own size into the hidden
         ' TempPrevPic, and PrevPic zooms it into 130x130. Transparency takes the colour of pixel
         ' (0,0).
-        Dim dstImg As Bitmap
+        Dim srcImg As Bitmap
         Dim g As Graphics
 
         Try
@@ -260,12 +260,12 @@ Public Class ImageSetForm
             'その際ロードしたイメージをサイズを合わせて縮小して貼り付ける
             g = Graphics.FromImage(TempPrevPic.Image)
             'イメージのロード
-            dstImg = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(FilePath)))
+            srcImg = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(FilePath)))
             '透過色を設定
-            If TransparentOptCheck.Checked Then dstImg.MakeTransparent(dstImg.GetPixel(0, 0))
+            If TransparentOptCheck.Checked Then srcImg.MakeTransparent(srcImg.GetPixel(0, 0))
             '縮小して貼り付け
-            g.DrawImage(dstImg, 0, 0, TempPrevPic.Width, TempPrevPic.Height)
-            dstImg.Dispose()
+            g.DrawImage(srcImg, 0, 0, TempPrevPic.Width, TempPrevPic.Height)
+            srcImg.Dispose()
             g.Dispose()
 
             'プレビューの反映
