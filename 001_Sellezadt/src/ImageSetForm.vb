@@ -290,19 +290,19 @@ Public Class ImageSetForm
 
         ' Only p1 is resized. If the file cannot be loaded, p1 takes p2's size, and the failure
         ' shows up later in PrevImgDrawing.
-        Dim i As Image
+        Dim img As Image
 
         Try
 
             'イメージのロード
-            i = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(FilePath)))
+            img = Image.FromStream(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(FilePath)))
 
             'サイズを設定
-            p1.Width = i.Width
-            p1.Height = i.Height
+            p1.Width = img.Width
+            p1.Height = img.Height
 
             '解放処理
-            i.Dispose()
+            img.Dispose()
 
         Catch ex As Exception
 
