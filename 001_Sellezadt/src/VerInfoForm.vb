@@ -8,9 +8,7 @@ Public Class VerInfoForm
         'アイコンを取得する
         Dim ic As New Icon(Me.Icon, Me.IconPic.Width, Me.IconPic.Height)
         'アイコンをビットマップに変換する
-        Dim bmp As New Bitmap(ic.ToBitmap, 32, 32)
-
-        Me.IconPic.Image = bmp
+        Me.IconPic.Image = New Bitmap(ic.ToBitmap, 32, 32)
 
     End Sub
 
