@@ -122,17 +122,17 @@ Partial Public Class MainForm
     ''' </summary>
     Private Function ScriptDispStr(ByVal Script As String) As String
         Dim i As Integer = Script.IndexOf("//") + 2
-        Dim Phoneme As String = Script.Substring(0, i)
+        Dim Command As String = Script.Substring(0, i)
         Dim Arg As String = Script.Substring(i)
         Dim PosName() As String = {"中央", "左", "右"}
-        Select Case Phoneme
+        Select Case Command
             Case "【グラフィック表示】//", "【フェイス表示】//", "【BGM再生】//", "【音声再生】//"
-                Return Phoneme & ThumbnailSetForm.GetFileName(Arg, True)
+                Return Command & ThumbnailSetForm.GetFileName(Arg, True)
             Case "【立ち絵表示】//"
                 i = Arg.LastIndexOf(",")
-                If i > -1 Then Return Phoneme & ThumbnailSetForm.GetFileName(Arg.Remove(i), True) & "," & PosName(CInt(Arg.Substring(i + 1)))
+                If i > -1 Then Return Command & ThumbnailSetForm.GetFileName(Arg.Remove(i), True) & "," & PosName(CInt(Arg.Substring(i + 1)))
             Case "【立ち絵削除】//"
-                Return Phoneme & PosName(CInt(Arg))
+                Return Command & PosName(CInt(Arg))
         End Select
         Return Script
     End Function
