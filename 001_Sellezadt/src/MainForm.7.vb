@@ -91,10 +91,10 @@ Partial Public Class MainForm
         'ラベル本体の前後を保持し、本体の行をScriptSubListに展開する
         Dim StartScript As String = "<label " & LabelList.SelectedItem & ">$$"
         Dim StartIndex As Integer = ps.EventScript.IndexOf(StartScript) + StartScript.Length
-        TempScript1 = ps.EventScript.Remove(StartIndex)
-        TempScript2 = ps.EventScript.Substring(ps.EventScript.IndexOf("</label " & LabelList.SelectedItem & ">$$", StartIndex))
+        ScriptBeforeBody = ps.EventScript.Remove(StartIndex)
+        ScriptAfterBody = ps.EventScript.Substring(ps.EventScript.IndexOf("</label " & LabelList.SelectedItem & ">$$", StartIndex))
         ScriptSubList.Items.Clear()
-        For Each s As String In ps.EventScript.Substring(StartIndex, ps.EventScript.Length - StartIndex - TempScript2.Length).Split(New String() {"$$"}, StringSplitOptions.RemoveEmptyEntries)
+        For Each s As String In ps.EventScript.Substring(StartIndex, ps.EventScript.Length - StartIndex - ScriptAfterBody.Length).Split(New String() {"$$"}, StringSplitOptions.RemoveEmptyEntries)
             ScriptSubList.Items.Add(s)
         Next
         SetScriptList(ScriptSubList.Items.Count - 1)
@@ -107,13 +107,13 @@ Partial Public Class MainForm
     ''' ScriptSubListの行をps.EventScriptの選択ラベルに書き戻し、ScriptListに表示してIndex行を選択する
     ''' </summary>
     Private Sub SetScriptList(ByVal Index As Integer)
-        ps.EventScript = TempScript1
+        ps.EventScript = ScriptBeforeBody
         ScriptList.Items.Clear()
         For Each s As String In ScriptSubList.Items
             ps.EventScript &= s & "$$"
             ScriptList.Items.Add(ScriptDispStr(s))
         Next
-        ps.EventScript &= TempScript2
+        ps.EventScript &= ScriptAfterBody
         ScriptList.SelectedIndex = Index
     End Sub
 
