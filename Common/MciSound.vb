@@ -32,12 +32,12 @@ Partial Public Class MciSound
         ret = mciSendString(command, returnstring, 0, 0)
         If ret = 0 Then
             If Looping = True Then
-                returnstring = "play " & AliasName & " repeat"
+                command = "play " & AliasName & " repeat"
             Else
-                returnstring = "play " & AliasName
+                command = "play " & AliasName
             End If
-            command = ""
-            ret = mciSendString(returnstring, command, 0, 0)
+            returnstring = ""
+            ret = mciSendString(command, returnstring, 0, 0)
             Return True
         Else
             MessageBox.Show("指定ファイル（" & FileName & "）を再生できません" & vbCrLf _
@@ -60,11 +60,11 @@ Partial Public Class MciSound
         ret = mciSendString(command, returnstring, 0, 0)
 
         ' MCI keeps the file open until close, so close must come before any delete of the file.
-        returnstring = "close " & AliasName
-        command = ""
+        command = "close " & AliasName
+        returnstring = ""
 
         ' コマンド文字列を実行する
-        ret = mciSendString(returnstring, command, 0, 0)
+        ret = mciSendString(command, returnstring, 0, 0)
 
     End Sub
 
