@@ -263,8 +263,7 @@ Partial Public Class MsgDraw
             pos = MsgLine.IndexOf("<br>")
 
             If pos > -1 Then
-                Dim s As String = MsgLine.Remove(pos)
-                MsgLine = s & vbCr & MsgLine.Substring(pos + 4)
+                MsgLine = MsgLine.Remove(pos) & vbCr & MsgLine.Substring(pos + 4)
             Else
                 fin = True
             End If
