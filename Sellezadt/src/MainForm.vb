@@ -125,8 +125,8 @@ Partial Public Class MainForm
     ''' so any use of the scale before it is assigned goes wrong well away from here.
     ''' </summary>
     Private ScreenScale As Double   '/ プレビュー表示時のスケール
-    Private ScriptBeforeBody As String   '/ 更新中のスクリプト文字列の一時保持変数１
-    Private ScriptAfterBody As String   '/ 更新中のスクリプト文字列の一時保持変数２
+    Private ScriptBeforeBody As String   '/ 選択ラベルの本体より前のスクリプト文字列（開始タグまで）
+    Private ScriptAfterBody As String    '/ 選択ラベルの本体より後のスクリプト文字列（終了タグから）
     ''' <summary>
     ''' Integer fields start at 0, which is the first valid list index, not the -1 a ListBox reports
     ''' for no selection. This value alone cannot tell the first label from nothing chosen yet.
